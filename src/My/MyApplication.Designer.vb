@@ -1,0 +1,25 @@
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = True
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = My.Forms.mdiMain
+        End Sub
+
+        Protected Overrides Sub OnStartupNextInstance(ByVal eventArgs As Global.Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs)
+            My.Forms.mdiMain.Visible = True
+            My.Forms.mdiMain.timerDailyProcess.Enabled = False
+            MyBase.OnStartupNextInstance(eventArgs)
+        End Sub
+    End Class
+End Namespace

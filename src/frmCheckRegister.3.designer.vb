@@ -1,0 +1,4 @@
+Partial Class frmCheckRegister
+    Inherits System.Windows.Forms.Form
+
+End Class
