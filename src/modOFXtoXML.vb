@@ -746,7 +746,7 @@ Module modOFXtoXML
             ' start date. dtStartSearch is the upper bound, the statement end date. A statement
             ' starting on the 8th searches from the 1st, which covers the per-row window below
             ' that reaches five days before a posted date.
-            dtEndSearch = DateAdd(DateInterval.WeekOfYear, -1, frmOFXImport.lblTransStartDate.Text)
+            dtEndSearch = DateAdd(DateInterval.WeekOfYear, -1, CDate(frmOFXImport.lblTransStartDate.Text))
             dtStartSearch = frmOFXImport.lblTransEndDate.Text
             lngAcctGUID = fcnGetAcctGUID()
 

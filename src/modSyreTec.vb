@@ -587,13 +587,13 @@ Module modSyreTec
                         strNewDate = Nothing
                         Select Case datarowTransaction("Recurrence")
                             Case "Day(s)"
-                                strNewDate = DateAdd(DateInterval.Day, datarowTransaction("ZalledorInterval").ToString, datarowTransaction("TransDate"))
+                                strNewDate = DateAdd(DateInterval.Day, datarowTransaction("ZalledorInterval"), datarowTransaction("TransDate"))
                             Case "Week(s)"
-                                strNewDate = DateAdd(DateInterval.WeekOfYear, datarowTransaction("ZalledorInterval").ToString, datarowTransaction("TransDate"))
+                                strNewDate = DateAdd(DateInterval.WeekOfYear, datarowTransaction("ZalledorInterval"), datarowTransaction("TransDate"))
                             Case "Month(s)"
-                                strNewDate = DateAdd(DateInterval.Month, datarowTransaction("ZalledorInterval").ToString, datarowTransaction("TransDate"))
+                                strNewDate = DateAdd(DateInterval.Month, datarowTransaction("ZalledorInterval"), datarowTransaction("TransDate"))
                             Case "Year(s)"
-                                strNewDate = DateAdd(DateInterval.Year, datarowTransaction("ZalledorInterval").ToString, datarowTransaction("TransDate"))
+                                strNewDate = DateAdd(DateInterval.Year, datarowTransaction("ZalledorInterval"), datarowTransaction("TransDate"))
                         End Select
                         ' The advanced date stays on the in-memory row and is written back only by
                         ' the single Update after the loop, while each register entry is saved at
