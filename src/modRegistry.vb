@@ -81,8 +81,8 @@ Module modRegistry
             End If
             ' The container width is saved beside the splitter distance so the load can scale the
             ' distance when the container size differs.
-            key.SetValue("SpendingSplitterLocation", frmSpending.splitcontainerSpending.SplitterDistance, RegistryValueKind.String)
-            key.SetValue("SpendingSplitContainerWidth", frmSpending.splitcontainerSpending.Width, RegistryValueKind.String)
+            key.SetValue("SpendingSplitterLocation", frmSpending.splitcontainerSpending.SplitterDistance.ToString, RegistryValueKind.String)
+            key.SetValue("SpendingSplitContainerWidth", frmSpending.splitcontainerSpending.Width.ToString, RegistryValueKind.String)
 
             'Budget information
             strColumns = ""
@@ -94,15 +94,15 @@ Module modRegistry
 
                 key.SetValue("BudgetColumns", strColumns, RegistryValueKind.String)
             End If
-            key.SetValue("BudgetSplitterLocation", frmBudget.splitcontainerBudget.SplitterDistance, RegistryValueKind.String)
-            key.SetValue("BudgetSplitContainerWidth", frmBudget.splitcontainerBudget.Width, RegistryValueKind.String)
+            key.SetValue("BudgetSplitterLocation", frmBudget.splitcontainerBudget.SplitterDistance.ToString, RegistryValueKind.String)
+            key.SetValue("BudgetSplitContainerWidth", frmBudget.splitcontainerBudget.Width.ToString, RegistryValueKind.String)
 
             'main form navigation splitter
-            key.SetValue("LeftNavSplitterLocation", mdiMain.splitcontainerLeftNav.SplitterDistance, RegistryValueKind.String)
-            key.SetValue("LeftNavSplitContainerWidth", mdiMain.splitcontainerLeftNav.Width, RegistryValueKind.String)
+            key.SetValue("LeftNavSplitterLocation", mdiMain.splitcontainerLeftNav.SplitterDistance.ToString, RegistryValueKind.String)
+            key.SetValue("LeftNavSplitContainerWidth", mdiMain.splitcontainerLeftNav.Width.ToString, RegistryValueKind.String)
 
             'Main Form Splitter
-            key.SetValue("MainSplitterLocation", mdiMain.splitterMain.SplitPosition, RegistryValueKind.String)
+            key.SetValue("MainSplitterLocation", mdiMain.splitterMain.SplitPosition.ToString, RegistryValueKind.String)
 
             'Main Form Recurring column widths
             key.SetValue("MainRecurDescriptionWidth", mdiMain.lstvwPayRecurring.Columns(0).Width, RegistryValueKind.DWord)
@@ -119,10 +119,10 @@ Module modRegistry
             End If
 
             'unreconciled only options
-            key.SetValue("UnReconciledOnly", frmCheckRegister.chkUnreconciled.Checked, RegistryValueKind.String)
+            key.SetValue("UnReconciledOnly", frmCheckRegister.chkUnreconciled.Checked.ToString, RegistryValueKind.String)
 
             'Show pending automatic transactions
-            key.SetValue("ShowPendingAutoTransactions", mdiMain.mnuIncludeAutoTrans.Checked, RegistryValueKind.String)
+            key.SetValue("ShowPendingAutoTransactions", mdiMain.mnuIncludeAutoTrans.Checked.ToString, RegistryValueKind.String)
 
             'bill reminder at startup
             key.SetValue("BillReminder", mdiMain.systrayBillReminder.Checked, RegistryValueKind.DWord)
@@ -433,8 +433,8 @@ Module modRegistry
 
         ' ToArgb gives a signed Int32, stored as text. Opaque colors are negative; for example,
         ' opaque white is -1, which CInt and FromArgb read back unchanged.
-        key.SetValue("FormBackColor", clrBackColor.ToArgb, RegistryValueKind.String)
-        key.SetValue("ListBackColor", clrBackColorList.ToArgb, RegistryValueKind.String)
+        key.SetValue("FormBackColor", clrBackColor.ToArgb.ToString, RegistryValueKind.String)
+        key.SetValue("ListBackColor", clrBackColorList.ToArgb.ToString, RegistryValueKind.String)
         key.Close()
     End Sub
 
@@ -498,8 +498,8 @@ Module modRegistry
                 End If
 
                 'Main Form splitter
-                key.SetValue("OFXImportSplitterLocation", frmOFXImport.SplitContainer1.SplitterDistance, RegistryValueKind.String)
-                key.SetValue("OFXImportSplitContainerWidth", frmOFXImport.SplitContainer1.Width, RegistryValueKind.String)
+                key.SetValue("OFXImportSplitterLocation", frmOFXImport.SplitContainer1.SplitterDistance.ToString, RegistryValueKind.String)
+                key.SetValue("OFXImportSplitContainerWidth", frmOFXImport.SplitContainer1.Width.ToString, RegistryValueKind.String)
             Catch ex As Exception
                 subWriteErrorLog("Load OFX Registry Info", ex.Message)
             End Try
@@ -576,10 +576,10 @@ Module modRegistry
     Public Sub subSaveTypeColors()
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SolroVik\SyreTec", RegistryKeyPermissionCheck.ReadWriteSubTree)
 
-        key.SetValue("RowUnreconciledColor", colorUnreconciled.ToArgb, RegistryValueKind.String)
-        key.SetValue("RowReconciledColor", colorReconciled.ToArgb, RegistryValueKind.String)
-        key.SetValue("RowPendingColor", colorPending.ToArgb, RegistryValueKind.String)
-        key.SetValue("RowAutoPendingColor", colorAutoPending.ToArgb, RegistryValueKind.String)
+        key.SetValue("RowUnreconciledColor", colorUnreconciled.ToArgb.ToString, RegistryValueKind.String)
+        key.SetValue("RowReconciledColor", colorReconciled.ToArgb.ToString, RegistryValueKind.String)
+        key.SetValue("RowPendingColor", colorPending.ToArgb.ToString, RegistryValueKind.String)
+        key.SetValue("RowAutoPendingColor", colorAutoPending.ToArgb.ToString, RegistryValueKind.String)
         key.Close()
     End Sub
 

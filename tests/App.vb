@@ -1,0 +1,72 @@
+''' <summary>
+''' Starts and ends the program as its user does, through mdiMain's own load, in a scratch data
+''' folder, with the dialogs of a first or a later start answered.
+''' </summary>
+Public Module App
+    Public ReadOnly strDataFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "SyreTecTests", "Data")
+
+    Friend ReadOnly Property Forms As Global.SyreTec.My.MyProject.MyForms
+        Get
+            Return Global.SyreTec.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>A first start: no data folder saved, the folder and password given, the evaluation continued.</summary>
+    Public Sub FirstStart(Optional ByVal strPassword As String = "secret")
+        Quit()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\SolroVik", False)
+        If IO.Directory.Exists(strDataFolder) Then IO.Directory.Delete(strDataFolder, True)
+        Answer("frmSetZalledorDataLocation", Sub(formAnswer)
+                                                 CType(formAnswer, frmSetZalledorDataLocation).txtDataDirectory.Text = strDataFolder
+                                                 CType(formAnswer, frmSetZalledorDataLocation).btnSaveLocation.PerformClick()
+                                             End Sub)
+        Answer("frmSetPassword", Sub(formAnswer)
+                                     CType(formAnswer, frmSetPassword).txtPassword.Text = strPassword
+                                     CType(formAnswer, frmSetPassword).txtPassword2.Text = strPassword
+                                     CType(formAnswer, frmSetPassword).btnSet.PerformClick()
+                                 End Sub)
+        Answer("frmRegister", Sub(formAnswer) CType(formAnswer, frmRegister).btnContinue.PerformClick())
+        Forms.mdiMain.Show()
+    End Sub
+
+    ''' <summary>Answers the next password prompt.</summary>
+    Public Sub AnswerPassword(ByVal strPassword As String)
+        Answer("frmPassword", Sub(formAnswer)
+                                  CType(formAnswer, frmPassword).txtPassword.Text = strPassword
+                                  CType(formAnswer, frmPassword).btnOK.PerformClick()
+                              End Sub)
+    End Sub
+
+    ''' <summary>A later start, the password prompt answered with these passwords in turn.</summary>
+    Public Sub Restart(ByVal ParamArray strPasswords() As String)
+        Quit()
+        For Each strPassword As String In strPasswords
+            AnswerPassword(strPassword)
+        Next
+        Answer("frmRegister", Sub(formAnswer) CType(formAnswer, frmRegister).btnContinue.PerformClick())
+        Forms.mdiMain.Show()
+    End Sub
+
+    Public Sub Quit()
+        If Forms.mdiMain.Visible Then Forms.mdiMain.Close()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Creates an account through frmManageAccount, as Accounts > New Account does.</summary>
+    Public Sub CreateAccount(ByVal strName As String, Optional ByVal strType As String = "Checking", Optional ByVal strBeginningBalance As String = "0")
+        Answer("frmManageAccount", Sub(formAnswer)
+                                       Dim formAccount As frmManageAccount = CType(formAnswer, frmManageAccount)
+                                       formAccount.txtAcctName.Text = strName
+                                       formAccount.cmbAcctType.Text = strType
+                                       formAccount.txtBeginningBalance.Text = strBeginningBalance
+                                       formAccount.btnUpdateAccount.PerformClick()
+                                   End Sub)
+        Forms.mdiMain.mnuNewAccount.PerformClick()
+    End Sub
+
+    ''' <summary>Makes the named account the current one, as the account box does.</summary>
+    Public Sub ChooseAccount(ByVal strName As String)
+        Forms.mdiMain.cmbCurrentAccount.SelectedIndex = Forms.mdiMain.cmbCurrentAccount.FindStringExact(strName)
+        Application.DoEvents()
+    End Sub
+End Module
