@@ -7,4 +7,4 @@ dotnet build tests/SyreTec.Tests.vbproj -nologo -v q
 scratch=$(mktemp -d)
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 LANG=en_US.UTF-8 MONO_IOMAP=all HOME="$scratch" MONO_REGISTRY_PATH="$scratch/registry" \
-  xvfb-run -a mono "$runner" tests/bin/Debug/net48/SyreTec.Tests.dll "$@"
+  xvfb-run -a mono "$runner" tests/bin/Debug/net48/SyreTec.Tests.dll -noappdomain "$@"

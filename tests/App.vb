@@ -70,3 +70,23 @@ Public Module App
         Application.DoEvents()
     End Sub
 End Module
+
+''' <summary>Raises a grid's cell events, as a click on that cell does.</summary>
+Public Module Grid
+    Public Function RowIndex(ByVal grd As DataGridView, ByVal strColumn As String, ByVal strValue As String) As Integer
+        Return grd.Rows.Cast(Of DataGridViewRow).First(Function(rowEach) CStr(rowEach.Cells(strColumn).Value) = strValue).Index
+    End Function
+
+    Public Sub ClickContent(ByVal grd As DataGridView, ByVal strColumn As String, ByVal iRow As Integer)
+        Raise(grd, "OnCellContentClick", New DataGridViewCellEventArgs(grd.Columns(strColumn).Index, iRow))
+    End Sub
+
+    Public Sub ClickCell(ByVal grd As DataGridView, ByVal strColumn As String, ByVal iRow As Integer)
+        Raise(grd, "OnCellMouseClick", New DataGridViewCellMouseEventArgs(grd.Columns(strColumn).Index, iRow, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+    End Sub
+
+    Private Sub Raise(ByVal grd As DataGridView, ByVal strMethod As String, ByVal e As EventArgs)
+        GetType(DataGridView).GetMethod(strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {e})
+        Application.DoEvents()
+    End Sub
+End Module

@@ -27,6 +27,8 @@ Public Module Ui
             threadUi.SetApartmentState(ApartmentState.STA)
             threadUi.IsBackground = True
             threadUi.Start()
+            ' The forms are closed on their own thread at the end, not by Mono's finalizers.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Run(AddressOf Quit)
         End If
         Dim exFailure As ExceptionDispatchInfo = Nothing
         Using eventDone As New ManualResetEventSlim

@@ -1,0 +1,46 @@
+Public Class AccountTests
+    <Fact>
+    Public Sub ATakenAccountNameIsRefused()
+        Run(Sub()
+                FirstStart()
+                CreateAccount("House")
+                CreateAccount("HOUSE")
+                Assert.Equal({"That account already exists."}, Messages)
+                Assert.Equal(1, fcnBuildDataTable("Select * from Accounts").Rows.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnAccountIsEditedClosedAndDeleted()
+        Run(Sub()
+                FirstStart()
+                CreateAccount("Old", "Savings", "10")
+                Dim grdSummary As DataGridView = Forms.frmAccounts.grdSummary
+                Answer("frmManageAccount", Sub(formAnswer)
+                                               CType(formAnswer, frmManageAccount).txtAcctName.Text = "Older"
+                                               CType(formAnswer, frmManageAccount).chkClosed.Checked = True
+                                               CType(formAnswer, frmManageAccount).btnUpdateAccount.PerformClick()
+                                           End Sub)
+                ClickContent(grdSummary, "colEdit", RowIndex(grdSummary, "colAcctName", "Old"))
+                Dim iClosed As Integer = RowIndex(grdSummary, "colAcctName", "Older")
+                Assert.Equal("Closed", grdSummary.Rows(iClosed - 1).Cells("colType").Value)
+                Assert.Equal("Delete Account", grdSummary.Rows(iClosed).Cells("colRecBalance").Value)
+                ClickContent(grdSummary, "colRecBalance", iClosed)
+                Assert.Equal(0, fcnBuildDataTable("Select * from Accounts").Rows.Count)
+                Assert.Equal(0, grdSummary.RowCount)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheSummaryGroupsAccountsWithBalancesAndTotals()
+        Run(Sub()
+                FirstStart()
+                CreateAccount("Wallet", "Checking", "100")
+                CreateAccount("Bank", "Checking", "$1,250.50")
+                CreateAccount("Piggy", "Savings", "5")
+                Dim grdSummary As DataGridView = Forms.frmAccounts.grdSummary
+                Dim strRows As String = String.Join("|", grdSummary.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("colType").Value & ";" & rowEach.Cells("colAcctName").Value & ";" & rowEach.Cells("colBalance").Value))
+                Assert.Equal("Checking;;|Checking;Wallet;$100.00|Checking;Bank;$1,250.50|;Total:;1350.5|Savings;;|Savings;Piggy;$5.00|;Total:;5", strRows)
+            End Sub)
+    End Sub
+End Class
