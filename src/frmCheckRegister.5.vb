@@ -88,6 +88,60 @@ Partial Public Class frmCheckRegister
         subCheckEnablePaymentAddButton()
     End Sub
 
+    Private Sub cmbPaymentCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPaymentCategory.SelectedIndexChanged
+        subCheckEnablePaymentAddButton()
+        chkPaymentTaxItem.Checked = fcnCheckIfTaxItem(cmbPaymentCategory.Text)
+    End Sub
+
+    Private Sub cmbDepositCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDepositCategory.SelectedIndexChanged
+        subCheckEnableDepositAddButton()
+        chkDepositTaxItem.Checked = fcnCheckIfTaxItem(cmbDepositCategory.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Voiding or un-voiding a check changes the balance, so an update recalculates it.
+    ''' </summary>
+    Private Sub chkPaymentVoid_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPaymentVoid.CheckedChanged
+        bVoidStatusChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' The payment twin of cmbDepositDescription_SelectedIndexChanged: pre-fills the other fields
+    ''' from the most recent payment with this description.
+    ''' </summary>
+    Private Sub cmbPaymentDescription_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPaymentDescription.SelectedIndexChanged
+        Dim datatable_SimilarTransaction As New DataTable
+        Dim adptSimilar As OleDbDataAdapter
+        Dim datarowLast As DataRow
+
+        If lblPaymentGUID.Text = vbNullString Then
+            adptSimilar = New OleDbDataAdapter("Select ZalledorTransaction,Category,DebitAmount,ZalledorComments,TransDate from AccountRegister where AcctGUID=? and TransType='Payment' and Description=? Order by TransDate", connZalledor)
+            adptSimilar.SelectCommand.Parameters.AddWithValue("@AcctGUID", CLng(mdiMain.lblCurrentAcctGUID.Text))
+            adptSimilar.SelectCommand.Parameters.AddWithValue("@Description", cmbPaymentDescription.Text)
+            adptSimilar.Fill(datatable_SimilarTransaction)
+            adptSimilar.Dispose()
+
+            If datatable_SimilarTransaction.Rows.Count > 0 Then
+                datarowLast = datatable_SimilarTransaction.Rows(datatable_SimilarTransaction.Rows.Count - 1)
+                ' A check number stands for the type "Check"; the next check number stays.
+                If IsNumeric(datarowLast("ZalledorTransaction").ToString) Then
+                    cmbPaymentType.Text = "Check"
+                Else
+                    cmbPaymentType.Text = datarowLast("ZalledorTransaction").ToString
+                End If
+                If datarowLast("Category").ToString = "Split Transaction" Then
+                    cmbPaymentCategory.Text = "(Unspecified)"
+                Else
+                    cmbPaymentCategory.Text = datarowLast("Category").ToString
+                End If
+                txtPaymentAmount.Text = FormatCurrency(datarowLast("DebitAmount").ToString)
+                txtPaymentNotes.Text = datarowLast("ZalledorComments").ToString
+            End If
+            datatable_SimilarTransaction.Dispose()
+            subCheckEnablePaymentAddButton()
+        End If
+    End Sub
+
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     '''   Once an existing description is selected from the dropdown list
@@ -230,7 +284,14 @@ Partial Public Class frmCheckRegister
         If chkClearSearch.Checked = False And modSyreTec.bActionEnabled = True Then
             ' The box is disabled before reloading, and nothing in this handler enables it again.
             chkClearSearch.Enabled = False
+            subLoadRegisterView()
+        End If
+    End Sub
 
+    ''' <summary>
+    ''' Reloads the register for the period chosen in cmbRegisterView.
+    ''' </summary>
+    Public Sub subLoadRegisterView()
             Select Case cmbRegisterView.Text
                 Case "1 Month"
                     ' DateAdd keeps the result a valid date; one month back from March 31 gives
@@ -271,8 +332,20 @@ Partial Public Class frmCheckRegister
                     subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
 
             End Select
+    End Sub
 
-        End If
+    ''' <summary>
+    ''' Only the Custom view takes its start date from the picker, and Go reloads it; the other
+    ''' views reload at once.
+    ''' </summary>
+    Private Sub cmbRegisterView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbRegisterView.SelectedIndexChanged
+        datetimeRegisterView.Enabled = (cmbRegisterView.Text = "Custom")
+        btnUpdateRegisterView.Enabled = datetimeRegisterView.Enabled
+        If cmbRegisterView.Text <> "Custom" Then subLoadRegisterView()
+    End Sub
+
+    Private Sub btnUpdateRegisterView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateRegisterView.Click
+        subLoadRegisterView()
     End Sub
 
     ''' -----------------------------------------------------------------------------
@@ -284,6 +357,117 @@ Partial Public Class frmCheckRegister
         ' All three labels must hold whole numbers or CLng throws. The transfer tab is cleared
         ' only when the delete reports success.
         If fcnDeleteCheckRegisterRecord(CLng(lblTransferCurrentRecordGUID.Text), CLng(lblTransferDepositAcctGUID.Text), CLng(lblTransferPaymentAcctGUID.Text)) = True Then subClearTransferTab()
+    End Sub
+
+    Private Sub btnTransferNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransferNew.Click
+        subClearTransferTab()
+    End Sub
+
+    ''' <summary>
+    ''' "&amp;Transfer" records a new transfer between the current account and the chosen one,
+    ''' "&amp;Update" rewrites the loaded one. "Transfer To:" makes the current account the paying
+    ''' side, "Transfer From:" the receiving side.
+    ''' </summary>
+    Private Sub btnTransferAddUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransferAddUpdate.Click
+        Dim lngCurrentAcctGUID As Long = CLng(mdiMain.lblCurrentAcctGUID.Text)
+        Dim lngOtherAcctGUID As Long
+        Dim lngTransferGUID As Long
+        Dim bTransferTo As Boolean = (cmbTransferToFrom.Text = "Transfer To:")
+        Dim adptTransfer As OleDbDataAdapter
+        Dim cmdbldrTransfer As OleDbCommandBuilder
+        Dim datatblTransfer As New DataTable
+
+        Cursor.Current = Cursors.WaitCursor
+        lngOtherAcctGUID = fcnBuildDataTableWithParameter("Select GUID from Accounts where AcctName=?", cmbTransferAccount.Text).Rows(0)("GUID")
+        If btnTransferAddUpdate.Text = "&Transfer" Then
+            ' Read back on the receiving account, so the new row comes last by GUID.
+            If bTransferTo Then
+                lngTransferGUID = fcnPerformTransfer(strSQLAccountRegister & lngOtherAcctGUID & ") Order by GUID", mdiMain.cmbCurrentAccount.Text, lngCurrentAcctGUID, cmbTransferAccount.Text, lngOtherAcctGUID, True)
+            Else
+                lngTransferGUID = fcnPerformTransfer(strSQLAccountRegister & lngCurrentAcctGUID & ") Order by GUID", cmbTransferAccount.Text, lngOtherAcctGUID, mdiMain.cmbCurrentAccount.Text, lngCurrentAcctGUID, False)
+            End If
+            If lngTransferGUID > 0 Then
+                grdCheckRegister.Rows.Add()
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = lngTransferGUID
+                subShowTransferRow(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1), bTransferTo)
+                subReSortCheckRegister()
+                subUpdateBalanceAndTotals(lngOtherAcctGUID, True)
+                mdiMain.stsStatusMessage.Text = "Transfer Added"
+            End If
+        Else
+            adptTransfer = New OleDbDataAdapter("Select * from AccountRegister where GUID=?", connZalledor)
+            adptTransfer.SelectCommand.Parameters.AddWithValue("@GUID", CLng(lblTransferCurrentRecordGUID.Text))
+            cmdbldrTransfer = New OleDbCommandBuilder(adptTransfer)
+            adptTransfer.Fill(datatblTransfer)
+            With datatblTransfer.Rows(0)
+                .Item("AcctGUID") = If(bTransferTo, lngOtherAcctGUID, lngCurrentAcctGUID)
+                .Item("PaymentAcctGUID") = If(bTransferTo, lngCurrentAcctGUID, lngOtherAcctGUID)
+                .Item("PaymentDescription") = "Transfer to - " & If(bTransferTo, cmbTransferAccount.Text, mdiMain.cmbCurrentAccount.Text)
+                .Item("Description") = "Transfer from - " & If(bTransferTo, mdiMain.cmbCurrentAccount.Text, cmbTransferAccount.Text)
+                .Item(If(bTransferTo, "PaymentReconciled", "Reconciled")) = chkTransferReconciled.Checked.ToString
+                .Item("CreditAmount") = FormatNumber(txtTransferAmount.Text, 2)
+                .Item("TransDate") = FormatDateTime(datepickTransfer.Text, DateFormat.ShortDate)
+                .Item("ZalledorComments") = txtTransferNotes.Text
+                .Item("TaxItem") = chkTransferTaxItem.Checked.ToString
+            End With
+            Try
+                adptTransfer.Update(datatblTransfer)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+            adptTransfer.Dispose()
+            cmdbldrTransfer.Dispose()
+            For Each rowRegister As DataGridViewRow In grdCheckRegister.Rows
+                If CStr(rowRegister.Cells("GUID").Value) = lblTransferCurrentRecordGUID.Text Then
+                    subShowTransferRow(rowRegister, bTransferTo)
+                    Exit For
+                End If
+            Next
+            subReSortCheckRegister()
+            ' Only a changed amount changes the balances.
+            subUpdateBalanceAndTotals(lngOtherAcctGUID, FormatNumber(txtTransferAmount.Text, 2) <> FormatNumber(lblTransferOriginalAmount.Text, 2))
+            mdiMain.stsStatusMessage.Text = "Transfer Updated"
+        End If
+        subClearTransferTab()
+        Cursor.Current = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Shows the transfer on the tab in a register row, from the current account's side.
+    ''' </summary>
+    Private Sub subShowTransferRow(ByVal rowRegister As DataGridViewRow, ByVal bTransferTo As Boolean)
+        rowRegister.Cells("ZalledorTransaction").Value = If(CDate(datepickTransfer.Text) > Now, "Pending", "Transfer")
+        rowRegister.Cells("TransDate").Value = datepickTransfer.Value
+        rowRegister.Cells("colCategory").Value = "Transfer"
+        rowRegister.Cells("Description").Value = If(bTransferTo, "Transfer to - ", "Transfer from - ") & cmbTransferAccount.Text
+        rowRegister.Cells(If(bTransferTo, "DebitAmount", "CreditAmount")).Value = FormatCurrency(txtTransferAmount.Text, 2)
+        rowRegister.Cells(If(bTransferTo, "CreditAmount", "DebitAmount")).Value = Nothing
+        rowRegister.Cells("Reconciled").Value = chkTransferReconciled.Checked.ToString
+        subSetRowBackColor(rowRegister)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes, after a confirmation, every entry the register holds for the current account with
+    ''' its split lines. Pending automatic rows have no GUID: they are not entries yet.
+    ''' </summary>
+    Private Sub btnDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAll.Click
+        Dim cmdDelete As OleDbCommand
+
+        If MsgBox("Are you sure you want to delete all of the records in the register?", MsgBoxStyle.YesNo, "Delete all records") = MsgBoxResult.Yes Then
+            For Each rowRegister As DataGridViewRow In grdCheckRegister.Rows
+                If rowRegister.Cells("GUID").Value <> Nothing Then
+                    For Each strSQL As String In {"Delete from SplitEntry where TransactionGUID=?", "Delete from AccountRegister where GUID=?"}
+                        cmdDelete = New OleDbCommand(strSQL, connZalledor)
+                        cmdDelete.Parameters.AddWithValue("@GUID", CLng(rowRegister.Cells("GUID").Value))
+                        cmdDelete.ExecuteNonQuery()
+                        cmdDelete.Dispose()
+                    Next
+                End If
+            Next
+            grdCheckRegister.Rows.Clear()
+            subGetAccountSummaryData()
+            subCalculateRegisterBalance()
+        End If
     End Sub
 
     ''' -----------------------------------------------------------------------------

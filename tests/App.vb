@@ -53,12 +53,15 @@ Public Module App
     End Sub
 
     ''' <summary>Creates an account through frmManageAccount, as Accounts > New Account does.</summary>
-    Public Sub CreateAccount(ByVal strName As String, Optional ByVal strType As String = "Checking", Optional ByVal strBeginningBalance As String = "0")
+    Public Sub CreateAccount(ByVal strName As String, Optional ByVal strType As String = "Checking", Optional ByVal strBeginningBalance As String = "0", Optional ByVal strNextCheck As String = "")
         Answer("frmManageAccount", Sub(formAnswer)
                                        Dim formAccount As frmManageAccount = CType(formAnswer, frmManageAccount)
                                        formAccount.txtAcctName.Text = strName
                                        formAccount.cmbAcctType.Text = strType
                                        formAccount.txtBeginningBalance.Text = strBeginningBalance
+                                       formAccount.txtNextCheckNumber.Text = strNextCheck
+                                       formAccount.chkInBudget.Checked = True
+                                       formAccount.chkInTaxes.Checked = True
                                        formAccount.btnUpdateAccount.PerformClick()
                                    End Sub)
         Forms.mdiMain.mnuNewAccount.PerformClick()

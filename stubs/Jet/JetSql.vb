@@ -167,3 +167,15 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Module
 End Namespace
+
+Namespace Global.System.Data.OleDb
+    ''' <summary>Jet's IsNumeric, for the SQL that calls it.</summary>
+    <SqliteFunction(Name:="ISNUMERIC", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class JetIsNumeric
+        Inherits SqliteFunction
+
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Return If(IsNumeric(args(0)), 1, 0)
+        End Function
+    End Class
+End Namespace

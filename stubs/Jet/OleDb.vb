@@ -48,6 +48,10 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetIsNumeric))
+        End Sub
+
         Friend Sub OpenFile()
             SqliteConn = New SqliteConnection("Data Source=" & FilePath & ";Version=3")
             SqliteConn.Open()

@@ -1,0 +1,50 @@
+''' <summary>Enters transactions on the register's tabs as its user does.</summary>
+Public Module Entry
+    Public Sub AddPayment(ByVal strDescription As String, ByVal strAmount As String, Optional ByVal strType As String = "Debit", Optional ByVal strCategory As String = "(Unspecified)", Optional ByVal dateWhen As Date = Nothing)
+        With Forms.frmCheckRegister
+            .tabctrlTransactions.SelectedTab = .tabPayment
+            .cmbPaymentType.Text = strType
+            .cmbPaymentDescription.Text = strDescription
+            .cmbPaymentCategory.Text = strCategory
+            .txtPaymentAmount.Text = strAmount
+            .datepickPayment.Value = If(dateWhen = Nothing, Today, dateWhen)
+            .btnPaymentAddUpdate.PerformClick()
+        End With
+    End Sub
+
+    Public Sub AddDeposit(ByVal strDescription As String, ByVal strAmount As String, Optional ByVal strCategory As String = "(Unspecified)", Optional ByVal dateWhen As Date = Nothing)
+        With Forms.frmCheckRegister
+            .tabctrlTransactions.SelectedTab = .tabDeposit
+            .cmbDepositDescription.Text = strDescription
+            .cmbDepositCategory.Text = strCategory
+            .txtDepositAmount.Text = strAmount
+            .datepickDeposit.Value = If(dateWhen = Nothing, Today, dateWhen)
+            .btnDepositAddUpdate.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>The register's rows as "Description Debit Credit Balance", joined by "|".</summary>
+    Public Function RegisterRows() As String
+        Return String.Join("|", Forms.frmCheckRegister.grdCheckRegister.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("Description").Value & " " & rowEach.Cells("DebitAmount").Value & " " & rowEach.Cells("CreditAmount").Value & " " & rowEach.Cells("colRegisterBalance").Value))
+    End Function
+End Module
+
+''' <summary>Opens the program's child forms as their links do.</summary>
+Public Module Children
+    Public Sub Open(ByVal formChild As Form)
+        Forms.mdiMain.subLoadActivateChildForm(formChild, formChild.Text)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Adds a category on frmCategories; a goal puts it in the budget.</summary>
+    Public Sub AddCategory(ByVal strName As String, Optional ByVal bTaxItem As Boolean = False, Optional ByVal strGoal As String = "")
+        Open(Forms.frmCategories)
+        With Forms.frmCategories
+            .txtCategory.Text = strName
+            .chkCategoryTaxItem.Checked = bTaxItem
+            .chkCategoryInBudget.Checked = strGoal <> ""
+            .txtCategoryGoal.Text = strGoal
+            .btnCategoryAddUpdate.PerformClick()
+        End With
+    End Sub
+End Module
