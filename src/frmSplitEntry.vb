@@ -18,6 +18,9 @@ Public Class frmSplitEntry
         Dim datarowCategories As DataRow
 
         datatblCategories = fcnBuildDataTable("Select CategoryDescription from Categories Order by CategoryDescription")
+        ' No cell is being edited while the list fills: Mono refreshes an open combo editor with no
+        ' selection by looking up Nothing, which throws.
+        grdSplitEntry.CurrentCell = Nothing
 
         For Each datarowCategories In datatblCategories.Rows
             colSplitCategory.Items.Add(datarowCategories.Item("CategoryDescription"))

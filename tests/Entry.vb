@@ -5,8 +5,8 @@ Public Module Entry
             .tabctrlTransactions.SelectedTab = .tabPayment
             .cmbPaymentType.Text = strType
             .cmbPaymentDescription.Text = strDescription
-            .cmbPaymentCategory.Text = strCategory
-            .txtPaymentAmount.Text = strAmount
+            If .cmbPaymentCategory.Enabled Then .cmbPaymentCategory.SelectedIndex = .cmbPaymentCategory.FindStringExact(strCategory)
+            If strAmount <> "" Then .txtPaymentAmount.Text = strAmount
             .datepickPayment.Value = If(dateWhen = Nothing, Today, dateWhen)
             .btnPaymentAddUpdate.PerformClick()
         End With
@@ -16,11 +16,28 @@ Public Module Entry
         With Forms.frmCheckRegister
             .tabctrlTransactions.SelectedTab = .tabDeposit
             .cmbDepositDescription.Text = strDescription
-            .cmbDepositCategory.Text = strCategory
+            .cmbDepositCategory.SelectedIndex = .cmbDepositCategory.FindStringExact(strCategory)
             .txtDepositAmount.Text = strAmount
             .datepickDeposit.Value = If(dateWhen = Nothing, Today, dateWhen)
             .btnDepositAddUpdate.PerformClick()
         End With
+    End Sub
+
+    ''' <summary>Splits the payment about to be entered: each line "Category;Description;Amount".</summary>
+    Public Sub SplitPayment(ByVal ParamArray strLines() As String)
+        Answer("frmSplitEntry", Sub(formAnswer)
+                                    Dim grdSplit As DataGridView = CType(formAnswer, frmSplitEntry).grdSplitEntry
+                                    For Each strLine As String In strLines
+                                        Dim iRow As Integer = grdSplit.Rows.Add()
+                                        grdSplit.Rows(iRow).Cells("colSplitCategory").Value = strLine.Split(";"c)(0)
+                                        grdSplit.Rows(iRow).Cells("colSplitDescription").Value = strLine.Split(";"c)(1)
+                                        grdSplit.Rows(iRow).Cells("colSplitAmount").Value = strLine.Split(";"c)(2)
+                                    Next
+                                    CType(formAnswer, frmSplitEntry).subCalculateSplitTotal()
+                                    CType(formAnswer, frmSplitEntry).btnSave.PerformClick()
+                                End Sub)
+        Forms.frmCheckRegister.tabctrlTransactions.SelectedTab = Forms.frmCheckRegister.tabPayment
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmCheckRegister.lnklblPaymentSplitEntry, {New LinkLabelLinkClickedEventArgs(Forms.frmCheckRegister.lnklblPaymentSplitEntry.Links(0))})
     End Sub
 
     ''' <summary>The register's rows as "Description Debit Credit Balance", joined by "|".</summary>

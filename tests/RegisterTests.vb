@@ -112,6 +112,25 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub APaymentIsSplitIntoCategories()
+        Run(Sub()
+                StartWithAccounts("Checking")
+                AddCategory("Food")
+                AddCategory("Fuel")
+                Open(Forms.frmCheckRegister)
+                Forms.frmCheckRegister.cmbPaymentDescription.Text = "Store"
+                SplitPayment("Food;Bread;12.50", "Fuel;Gas;30")
+                Assert.Equal({"Split Transaction", "$42.50"}, {Forms.frmCheckRegister.cmbPaymentCategory.Text, Forms.frmCheckRegister.txtPaymentAmount.Text})
+                AddPayment("Store", "")
+                Dim datatblSplit As DataTable = fcnBuildDataTable("Select Category,Description,Amount from SplitEntry Order by GUID")
+                Assert.Equal("Food Bread 12.5|Fuel Gas 30", String.Join("|", datatblSplit.Rows.Cast(Of DataRow).Select(Function(rowEach) String.Join(" ", rowEach.ItemArray))))
+                Assert.Equal("Store $42.50  $57.50", RegisterRows())
+                ClickContent(Forms.frmCheckRegister.grdCheckRegister, "Description", 0)
+                Assert.True(Forms.frmCheckRegister.lblPaymentSplitTransaction.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReconcileVoidAndATaxCategory()
         Run(Sub()
                 StartWithAccounts("Checking", "7")

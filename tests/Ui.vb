@@ -15,6 +15,7 @@ Public Module Ui
     Private timerAnswer As System.Windows.Forms.Timer
     Private ReadOnly lstAnswers As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly setAnswered As New HashSet(Of Form)
+    Private ReadOnly setSeen As New HashSet(Of Form)
     Public ReadOnly Messages As New List(Of String)
 
     Public Sub Run(ByVal actionTest As Action)
@@ -68,8 +69,11 @@ Public Module Ui
 
     Private Sub subAnswer(ByVal sender As Object, ByVal e As EventArgs)
         setAnswered.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
+        setSeen.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
         For Each formOpen As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not formOpen.Visible OrElse Not formOpen.Modal OrElse setAnswered.Contains(formOpen) Then Continue For
+            ' A dialog is answered from the tick after the one that first saw it, inside its own loop.
+            If setSeen.Add(formOpen) Then Continue For
             Dim bMessage As Boolean = formOpen.GetType.Name = "MessageBoxForm"
             Dim strName As String = If(bMessage, "MessageBox", formOpen.Name)
             Dim iAnswer As Integer = lstAnswers.FindIndex(Function(pairEach) pairEach.Key = strName)

@@ -124,14 +124,15 @@ Namespace Global.System.Data.OleDb
             Dim iRows As Integer = 0
             Using cmdSqlite As SqliteCommand = JetSql.fcnCommand(Me, cmdJet, lstAliases), readerSqlite As SqliteDataReader = cmdSqlite.ExecuteReader()
                 Dim datatblSchema As DataTable = readerSqlite.GetSchemaTable()
-                Dim strNames(readerSqlite.FieldCount - 1) As String
+                Dim strOwnNames(readerSqlite.FieldCount - 1) As String
                 For i As Integer = 0 To readerSqlite.FieldCount - 1
-                    strNames(i) = readerSqlite.GetName(i)
-                    If Not lstAliases.Contains(strNames(i)) Then strNames(i) = strNames(i).Substring(strNames(i).LastIndexOf("."c) + 1)
+                    strOwnNames(i) = readerSqlite.GetName(i)
+                    If Not lstAliases.Contains(strOwnNames(i)) Then strOwnNames(i) = strOwnNames(i).Substring(strOwnNames(i).LastIndexOf("."c) + 1)
                 Next
+                Dim strNames() As String = CType(strOwnNames.Clone, String())
                 For i As Integer = 0 To readerSqlite.FieldCount - 1
-                    Dim strOwnName As String = strNames(i)
-                    If Not lstAliases.Contains(readerSqlite.GetName(i)) AndAlso strNames.Count(Function(strName) strName = strOwnName) > 1 Then
+                    Dim strOwnName As String = strOwnNames(i)
+                    If Not lstAliases.Contains(readerSqlite.GetName(i)) AndAlso strOwnNames.Count(Function(strName) strName = strOwnName) > 1 Then
                         strNames(i) = If(readerSqlite.GetName(i).Contains("."), readerSqlite.GetName(i), datatblSchema.Rows(i)("BaseTableName").ToString & "." & strOwnName)
                     End If
                 Next

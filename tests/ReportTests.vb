@@ -1,0 +1,80 @@
+''' <summary>
+''' Spending, budget and taxes for a month holding a plain payment, a payment split across two
+''' categories and a deposit, all entered through the register.
+''' </summary>
+Public Class ReportTests
+    Private Sub StartWithAMonthOfEntries()
+        FirstStart()
+        CreateAccount("Main", "Checking", "1000")
+        ChooseAccount("Main")
+        AddCategory("Food", strGoal:="100")
+        AddCategory("Gifts", True, "50")
+        AddCategory("Salary", True)
+        Open(Forms.frmCheckRegister)
+        AddPayment("Market", "30", strCategory:="Food")
+        Forms.frmCheckRegister.cmbPaymentDescription.Text = "Mall"
+        SplitPayment("Food;Bread;20", "Gifts;Toy;30")
+        AddPayment("Mall", "50")
+        AddDeposit("Pay", "200", "Salary")
+    End Sub
+
+    Private Function Rows(ByVal grd As DataGridView) As String
+        Return String.Join("|", grd.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) String.Join(";", rowEach.Cells.Cast(Of DataGridViewCell).Select(Function(cellEach) cellEach.Value))))
+    End Function
+
+    <Fact>
+    Public Sub SpendingByCategoryAndByDescriptionWithDetail()
+        Run(Sub()
+                StartWithAMonthOfEntries()
+                Open(Forms.frmSpending)
+                With Forms.frmSpending
+                    .datepickBudgetStartDate.Value = DateAdd(DateInterval.Day, -1, Today)
+                    .rdoBudgetCategory.Checked = True
+                    .btnGetSpendingInfo.PerformClick()
+                    Assert.Equal("Food;$25.00;$50.00;2;63%|Gifts;$30.00;$30.00;1;38%", Rows(.grdSpendingPayments))
+                    Assert.Equal("Salary;$200.00;$200.00;1;100%", Rows(.grdSpendingDeposits))
+                    Assert.Equal({"$200.00", "$80.00"}, {.lblBudgetDepositTotals.Text, .lblBudgetPaymentTotals.Text})
+                    .rdoBudgetDescription.Checked = True
+                    .btnGetSpendingInfo.PerformClick()
+                    Assert.Equal("Bread;$20.00;$20.00;1;25%|Market;$30.00;$30.00;1;38%|Toy;$30.00;$30.00;1;38%", Rows(.grdSpendingPayments))
+                    Dim strDetail As String = ""
+                    Answer("frmBudgetDetail", Sub(formAnswer)
+                                                  strDetail = formAnswer.Text & ": " & CType(formAnswer, frmBudgetDetail).grdBudgetDetail.Rows(0).Cells("colDescription").Value
+                                                  formAnswer.Close()
+                                              End Sub)
+                    ClickContent(.grdSpendingPayments, "colPaymentDescription", 2)
+                    Assert.Equal("Spending Detail: *Toy", strDetail)
+                End With
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheBudgetComparesEachGoalWithTheMonthsPayments()
+        Run(Sub()
+                StartWithAMonthOfEntries()
+                Open(Forms.frmBudget)
+                With Forms.frmBudget
+                    .cmbBudgetMonth.Text = Today.Month.ToString
+                    .cmbBudgetYear.Text = Today.Year.ToString
+                    .btnShowBudget.PerformClick()
+                    Assert.Equal("Food;$100.00;$50.00;$50.00|Gifts;$50.00;$30.00;$20.00", Rows(.grdBudget))
+                    Assert.Equal({50, 30}, .chrtBudget.Series("seriesActual").Points.Select(Function(pointEach) pointEach.YValues(0)).Reverse)
+                End With
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TaxesListTaxItemsOfTheYearByCategory()
+        Run(Sub()
+                StartWithAMonthOfEntries()
+                AddPayment("Shop", "12", strCategory:="Gifts")
+                Open(Forms.frmTaxes)
+                With Forms.frmTaxes
+                    .cmbTaxYear.Text = Today.Year.ToString
+                    .btnShowTaxItems.PerformClick()
+                    Assert.Equal("Gifts;;;;;;|;Main;Debit;" & Today & ";Shop;12;|Total;;;;;12;|Salary;;;;;;|;Main;Deposit;" & Today & ";Pay;;200|Total;;;;;;200|Grand Totals;;;;;12;200", Rows(.grdTaxItems))
+                End With
+            End Sub)
+    End Sub
+End Class
