@@ -73,7 +73,7 @@ Public Class ReportTests
                 With Forms.frmTaxes
                     .cmbTaxYear.Text = Today.Year.ToString
                     .btnShowTaxItems.PerformClick()
-                    Assert.Equal("Gifts;;;;;;|;Main;Debit;" & Today & ";Shop;12;|Total;;;;;12;|Salary;;;;;;|;Main;Deposit;" & Today & ";Pay;;200|Total;;;;;;200|Grand Totals;;;;;12;200", Rows(.grdTaxItems))
+                    Assert.Equal("Gifts;;;;;;|;Main;Debit;" & Today.ToString & ";Shop;12;|Total;;;;;12;|Salary;;;;;;|;Main;Deposit;" & Today.ToString & ";Pay;;200|Total;;;;;;200|Grand Totals;;;;;12;200", Rows(.grdTaxItems))
                 End With
             End Sub)
     End Sub
