@@ -10,12 +10,20 @@ Public Class ListViewItemComparer
     End Sub
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Dim strX As String = CType(x, ListViewItem).SubItems(iColumn).Text
-        Dim strY As String = CType(y, ListViewItem).SubItems(iColumn).Text
+        Dim strX As String = fcnSubItemText(CType(x, ListViewItem))
+        Dim strY As String = fcnSubItemText(CType(y, ListViewItem))
 
         If IsDate(strX) And IsDate(strY) Then
             Return Date.Compare(CDate(strX), CDate(strY))
         End If
         Return String.Compare(strX, strY)
+    End Function
+
+    ''' <summary>
+    ''' An item is sorted as it is added, before its sub-items are: a missing one counts as empty.
+    ''' </summary>
+    Private Function fcnSubItemText(ByVal lstItem As ListViewItem) As String
+        If lstItem.SubItems.Count <= iColumn Then Return ""
+        Return lstItem.SubItems(iColumn).Text
     End Function
 End Class

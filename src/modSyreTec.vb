@@ -155,6 +155,8 @@ Module modSyreTec
                 ' ZalledorInfo
                 strSQLTable = "Create Table ZalledorInfo ([Version] Text(10), [LastBackup] Date)"
                 subCreateTableOrIndex(cn2, strSQLTable, "ZalledorInfo")
+                strSQLIndex = "CREATE UNIQUE INDEX idx_Version ON ZalledorInfo ([Version]) WITH Primary"
+                subCreateTableOrIndex(cn2, strSQLIndex, "ZalledorInfo")
                 'Categories
                 strSQLTable = "Create Table Categories ([CategoryDescription] Text(50), [TaxItem] Logical, [InBudget] Logical, [Goal] Currency)"
                 subCreateTableOrIndex(cn2, strSQLTable, "Categories")
