@@ -48,7 +48,7 @@ Public Module App
     End Sub
 
     Public Sub Quit()
-        If Forms.mdiMain.Visible Then Forms.mdiMain.Close()
+        If Forms.mdiMain.IsHandleCreated Then Forms.mdiMain.Close()
         Application.DoEvents()
     End Sub
 
