@@ -36,6 +36,11 @@ Public Module Ui
             queueWork.Add(Sub()
                               Try
                                   If timerAnswer Is Nothing Then
+                                      ' An exception on the message loop is kept as a message, where a test sees it.
+                                      AddHandler Application.ThreadException, Sub(sender, e)
+                                                                                   Messages.Add(e.Exception.ToString)
+                                                                                   Console.WriteLine(e.Exception.ToString)
+                                                                               End Sub
                                       timerAnswer = New System.Windows.Forms.Timer With {.Interval = 30}
                                       AddHandler timerAnswer.Tick, AddressOf subAnswer
                                       timerAnswer.Start()

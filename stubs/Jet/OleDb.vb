@@ -203,8 +203,15 @@ Namespace Global.System.Data.OleDb
             Me.SelectCommand = selectCommand
         End Sub
 
+        ''' <summary>A closed connection is opened for the fill and closed again, as ADO.NET does.</summary>
         Public Function Fill(ByVal dataTable As DataTable) As Integer
-            Return SelectCommand.Connection.Fill(SelectCommand, dataTable)
+            Dim bClosed As Boolean = SelectCommand.Connection.State <> ConnectionState.Open
+            If bClosed Then SelectCommand.Connection.Open()
+            Try
+                Return SelectCommand.Connection.Fill(SelectCommand, dataTable)
+            Finally
+                If bClosed Then SelectCommand.Connection.Close()
+            End Try
         End Function
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
             If Not dataSet.Tables.Contains(srcTable) Then dataSet.Tables.Add(srcTable)
