@@ -97,7 +97,7 @@ Public Class frmAccounts
                 grdSummary.Rows.Add() 'insert total row
                 ' A fresh text cell replaces the link cell, so "Total:" is not clickable and fails
                 ' the link-cell check in the click handler.
-                grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName") = cellTemplate.Clone
+                subReplaceCell(grdSummary.Rows(grdSummary.Rows.Count - 1), "colAcctName", cellTemplate.Clone)
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Value = "Total:"
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Font = New Font(grdSummary.Font, FontStyle.Bold)
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -126,7 +126,7 @@ Public Class frmAccounts
                     subPopulateSummaryTable(dtAccts, False)
                     'Insert the total row
                     grdSummary.Rows.Add() 'insert total row
-                    grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName") = cellTemplate.Clone
+                    subReplaceCell(grdSummary.Rows(grdSummary.Rows.Count - 1), "colAcctName", cellTemplate.Clone)
                     grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Value = "Total:"
                     grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Font = New Font(grdSummary.Font, FontStyle.Bold)
                     grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -288,11 +288,11 @@ Public Class frmAccounts
             ' Closed accounts get a plain text name, so clicking it cannot make them current.
             If bClosed Then
                 'Insert normal cell if account was closed and add delete account button
-                grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName") = cTextTemplate.Clone
+                subReplaceCell(grdSummary.Rows(grdSummary.Rows.Count - 1), "colAcctName", cTextTemplate.Clone)
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Value = mydatatable.Rows(j).Item("AcctName").ToString
             Else
                 'Insert link cell if it is an active account
-                grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName") = lCellTemplate.Clone
+                subReplaceCell(grdSummary.Rows(grdSummary.Rows.Count - 1), "colAcctName", lCellTemplate.Clone)
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colAcctName").Value = mydatatable.Rows(j).Item("AcctName").ToString
             End If
             If bClosed Then
@@ -301,7 +301,7 @@ Public Class frmAccounts
                 lCellDelete.TrackVisitedState = False
                 ' This link cell replaces the reconciled balance of a closed row. The click
                 ' handler recognises the row by its text.
-                grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colRecBalance") = lCellDelete
+                subReplaceCell(grdSummary.Rows(grdSummary.Rows.Count - 1), "colRecBalance", lCellDelete)
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colRecBalance").Value = "Delete Account"
                 grdSummary.Rows(grdSummary.Rows.Count - 1).Cells("colRecBalance").Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             End If

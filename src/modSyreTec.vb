@@ -787,7 +787,7 @@ Module modSyreTec
                 frmAccounts.grdSummary.Rows.Add()
                 ' Swaps in a plain text cell so the total label is not shown as a link the way
                 ' account names are.
-                frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName") = datacellText.Clone
+                subReplaceCell(frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1), "colAcctName", datacellText.Clone)
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Value = "Total:"
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Font = New Font(frmAccounts.grdSummary.Font, FontStyle.Bold)
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -819,7 +819,7 @@ Module modSyreTec
                     subPopulateSummaryTable(datatblAcctType, False)
 
                     frmAccounts.grdSummary.Rows.Add()
-                    frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName") = datacellText.Clone
+                    subReplaceCell(frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1), "colAcctName", datacellText.Clone)
                     frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Value = "Total:"
                     frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Font = New Font(frmAccounts.grdSummary.Font, FontStyle.Bold)
                     frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -921,16 +921,16 @@ Module modSyreTec
             frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colURL").Value = mydatatable.Rows(x)("Website").ToString
             If bClosed = True Then
                 ' Each row gets a Clone, because a grid cell instance can belong to only one row.
-                frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName") = datacellText.Clone
+                subReplaceCell(frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1), "colAcctName", datacellText.Clone)
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Value = mydatatable.Rows(x)("AcctName").ToString
             Else
-                frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName") = datacellLink.Clone
+                subReplaceCell(frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1), "colAcctName", datacellLink.Clone)
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colAcctName").Value = mydatatable.Rows(x)("AcctName").ToString
             End If
             If bClosed = True Then
                 Dim datacellDeleteLink As New System.Windows.Forms.DataGridViewLinkCell
                 datacellDeleteLink.TrackVisitedState = False
-                frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colRecBalance") = datacellDeleteLink
+                subReplaceCell(frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1), "colRecBalance", datacellDeleteLink)
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colRecBalance").Value = "Delete Account"
                 frmAccounts.grdSummary.Rows(frmAccounts.grdSummary.Rows.Count - 1).Cells("colRecBalance").Style.Alignment = DataGridViewContentAlignment.MiddleCenter
 
@@ -1123,6 +1123,17 @@ Module modSyreTec
         For x = 0 To datatblAcctList.Rows.Count - 1
             cmbCombobox.Items.Add(datatblAcctList.Rows(x)("AcctName").ToString)
         Next x
+    End Sub
+
+    ''' <summary>
+    ''' Puts a cell of another kind in a row's column. Removed and inserted, since Mono's cell
+    ''' indexer inserts the new cell beside the old one instead of replacing it.
+    ''' </summary>
+    Sub subReplaceCell(ByVal grdRow As DataGridViewRow, ByVal strColumn As String, ByVal cellNew As DataGridViewCell)
+        Dim iColumn As Integer = grdRow.DataGridView.Columns(strColumn).Index
+
+        grdRow.Cells.RemoveAt(iColumn)
+        grdRow.Cells.Insert(iColumn, cellNew)
     End Sub
 
     ''' <summary>

@@ -75,16 +75,18 @@ Public Module Ui
     Private Sub subAnswer(ByVal sender As Object, ByVal e As EventArgs)
         setAnswered.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
         setSeen.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
+
         For Each formOpen As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not formOpen.Visible OrElse Not formOpen.Modal OrElse setAnswered.Contains(formOpen) Then Continue For
             ' A dialog is answered from the tick after the one that first saw it, inside its own loop.
             If setSeen.Add(formOpen) Then Continue For
             Dim bMessage As Boolean = formOpen.GetType.Name = "MessageBoxForm"
-            Dim strName As String = If(bMessage, "MessageBox", formOpen.Name)
+            Dim strName As String = If(bMessage, "MessageBox", If(formOpen.Name = "", formOpen.GetType.Name, formOpen.Name))
             Dim iAnswer As Integer = lstAnswers.FindIndex(Function(pairEach) pairEach.Key = strName)
             If bMessage Then
                 Messages.Add(formOpen.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(formOpen).ToString)
             End If
+
             If iAnswer < 0 AndAlso Not bMessage Then Continue For
             Dim actionAnswer As Action(Of Form) = If(iAnswer < 0, Sub(formMessage) fcnButton(formMessage, "").PerformClick(), lstAnswers(iAnswer).Value)
             If iAnswer >= 0 Then lstAnswers.RemoveAt(iAnswer)
