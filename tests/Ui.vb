@@ -75,7 +75,6 @@ Public Module Ui
     Private Sub subAnswer(ByVal sender As Object, ByVal e As EventArgs)
         setAnswered.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
         setSeen.RemoveWhere(Function(formEach) formEach.IsDisposed OrElse Not formEach.Visible)
-
         For Each formOpen As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not formOpen.Visible OrElse Not formOpen.Modal OrElse setAnswered.Contains(formOpen) Then Continue For
             ' A dialog is answered from the tick after the one that first saw it, inside its own loop.
@@ -86,7 +85,6 @@ Public Module Ui
             If bMessage Then
                 Messages.Add(formOpen.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(formOpen).ToString)
             End If
-
             If iAnswer < 0 AndAlso Not bMessage Then Continue For
             Dim actionAnswer As Action(Of Form) = If(iAnswer < 0, Sub(formMessage) fcnButton(formMessage, "").PerformClick(), lstAnswers(iAnswer).Value)
             If iAnswer >= 0 Then lstAnswers.RemoveAt(iAnswer)
