@@ -58,12 +58,20 @@ Public Class MaintenanceTests
                 CreateAccount("Spare", "Savings", "1")
                 ChooseAccount("Main")
                 AddPayment("Later", "5")
+                ' The backup keeps the password it was made with, so the restore asks for it.
+                Answer("frmSetPassword", Sub(formAnswer)
+                                             CType(formAnswer, frmSetPassword).txtPassword.Text = "new"
+                                             CType(formAnswer, frmSetPassword).txtPassword2.Text = "new"
+                                             CType(formAnswer, frmSetPassword).btnSet.PerformClick()
+                                         End Sub)
+                Forms.mdiMain.mnuChangePassword.PerformClick()
+                AnswerPassword("secret")
                 Restore(Sub(formRestore)
                             formRestore.rdoFullAccount.Checked = True
                             formRestore.lstRestoreAccounts.SelectedIndex = formRestore.lstRestoreAccounts.FindStringExact("Main")
                             formRestore.btnRestoreAccount.PerformClick()
                         End Sub)
-                Restart("secret")
+                Restart("new")
                 Assert.Equal("Kept", String.Join("|", fcnBuildDataTable("Select Description from AccountRegister").Rows.Cast(Of DataRow).Select(Function(rowEach) rowEach(0))))
                 Assert.Equal(2, fcnBuildDataTable("Select * from Accounts").Rows.Count)
             End Sub)
