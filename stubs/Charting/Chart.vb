@@ -40,11 +40,34 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     ''' <summary>Elements looked up by position or by name.</summary>
     Public Class NamedCollection(Of T As ChartNamedElement)
         Inherits Collection(Of T)
+        Friend Owner As Control
+
         Default Public Overloads ReadOnly Property Item(ByVal strName As String) As T
             Get
                 Return Me.First(Function(element) element.Name = strName)
             End Get
         End Property
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As T)
+            MyBase.InsertItem(index, item)
+            If TypeOf item Is Series Then CType(CObj(item), Series).Points.Owner = Owner
+        End Sub
+    End Class
+
+    ''' <summary>A series' points; the chart is drawn again when they change.</summary>
+    Public Class DataPointCollection
+        Inherits Collection(Of DataPoint)
+        Friend Owner As Control
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As DataPoint)
+            MyBase.InsertItem(index, item)
+            If Owner IsNot Nothing Then Owner.Invalidate()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            If Owner IsNot Nothing Then Owner.Invalidate()
+        End Sub
     End Class
 
     Public Class BorderSkin
@@ -138,7 +161,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Property LegendText As String = ""
         Public Property MarkerSize As Integer
         Public Property Font As Font
-        Public ReadOnly Property Points As New Collection(Of DataPoint)
+        Public ReadOnly Property Points As New DataPointCollection
     End Class
 
     Public Class Chart
@@ -157,6 +180,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Sub New()
             DoubleBuffered = True
             ResizeRedraw = True
+            Series.Owner = Me
         End Sub
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
