@@ -95,8 +95,9 @@ Namespace Global.System.Data.OleDb
             ' Even parts are SQL; odd parts are quoted text.
             For iPart As Integer = 0 To strParts.Length - 1 Step 2
                 strParts(iPart) = regexDate.Replace(strParts(iPart), Function(matchDate) "'" & Date.Parse(matchDate.Groups(1).Value, Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd HH:mm:ss") & "'")
-                Dim iSelectListEnd As Integer = If(bInSelectList, regexSelectListEnd.Match(strParts(iPart)).Index, 0)
-                If bInSelectList AndAlso regexSelectListEnd.IsMatch(strParts(iPart)) Then bInSelectList = False Else If bInSelectList Then iSelectListEnd = strParts(iPart).Length
+                Dim matchListEnd As Match = regexSelectListEnd.Match(strParts(iPart))
+                Dim iSelectListEnd As Integer = If(Not bInSelectList, 0, If(matchListEnd.Success, matchListEnd.Index, strParts(iPart).Length))
+                If matchListEnd.Success Then bInSelectList = False
                 strParts(iPart) = regexBracketedQualified.Replace(strParts(iPart), Function(matchName)
                                                                                    If matchName.Index >= iSelectListEnd Then Return matchName.Groups(1).Value & ".[" & matchName.Groups(2).Value & "]"
                                                                                    lstAliases.Add(matchName.Groups(1).Value & "." & matchName.Groups(2).Value)

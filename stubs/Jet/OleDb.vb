@@ -63,7 +63,8 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             If Not IO.File.Exists(FilePath) Then Throw New IO.FileNotFoundException("Could not find file '" & FilePath & "'.")
             OpenFile()
-            If StoredPassword() <> "" AndAlso StoredPassword() <> Password Then
+            Dim strStoredPassword As String = StoredPassword()
+            If strStoredPassword <> "" AndAlso strStoredPassword <> Password Then
                 Close()
                 Throw New InvalidOperationException("Not a valid password.")
             End If
