@@ -20,13 +20,18 @@ Public Module App
                                                  CType(formAnswer, frmSetZalledorDataLocation).txtDataDirectory.Text = strDataFolder
                                                  CType(formAnswer, frmSetZalledorDataLocation).btnSaveLocation.PerformClick()
                                              End Sub)
+        AnswerSetPassword(strPassword)
+        Answer("frmRegister", Sub(formAnswer) CType(formAnswer, frmRegister).btnContinue.PerformClick())
+        Forms.mdiMain.Show()
+    End Sub
+
+    ''' <summary>Answers the next Set Password dialog with this password, typed twice.</summary>
+    Public Sub AnswerSetPassword(ByVal strPassword As String)
         Answer("frmSetPassword", Sub(formAnswer)
                                      CType(formAnswer, frmSetPassword).txtPassword.Text = strPassword
                                      CType(formAnswer, frmSetPassword).txtPassword2.Text = strPassword
                                      CType(formAnswer, frmSetPassword).btnSet.PerformClick()
                                  End Sub)
-        Answer("frmRegister", Sub(formAnswer) CType(formAnswer, frmRegister).btnContinue.PerformClick())
-        Forms.mdiMain.Show()
     End Sub
 
     ''' <summary>Answers the next password prompt.</summary>

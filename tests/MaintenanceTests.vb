@@ -59,11 +59,7 @@ Public Class MaintenanceTests
                 ChooseAccount("Main")
                 AddPayment("Later", "5")
                 ' The backup keeps the password it was made with, so the restore asks for it.
-                Answer("frmSetPassword", Sub(formAnswer)
-                                             CType(formAnswer, frmSetPassword).txtPassword.Text = "new"
-                                             CType(formAnswer, frmSetPassword).txtPassword2.Text = "new"
-                                             CType(formAnswer, frmSetPassword).btnSet.PerformClick()
-                                         End Sub)
+                AnswerSetPassword("new")
                 Forms.mdiMain.mnuChangePassword.PerformClick()
                 AnswerPassword("secret")
                 Restore(Sub(formRestore)
@@ -81,11 +77,7 @@ Public Class MaintenanceTests
     Public Sub AChangedPasswordRefusesTheOldOne()
         Run(Sub()
                 FirstStart("old")
-                Answer("frmSetPassword", Sub(formAnswer)
-                                             CType(formAnswer, frmSetPassword).txtPassword.Text = "new"
-                                             CType(formAnswer, frmSetPassword).txtPassword2.Text = "new"
-                                             CType(formAnswer, frmSetPassword).btnSet.PerformClick()
-                                         End Sub)
+                AnswerSetPassword("new")
                 Forms.mdiMain.mnuChangePassword.PerformClick()
                 Restart("old", "new")
                 Assert.Equal({"Not a valid password."}, Messages)
