@@ -63,7 +63,7 @@ Public Class frmAccounts
                         subDeleteAccount(CLng(grdSummary.Rows(e.RowIndex).Cells("colGUID").Value), CStr(grdSummary.Rows(e.RowIndex).Cells("colAcctName").Value))
                         ' The whole grid is rebuilt, so the deleted row and its group's totals are
                         ' gone.
-                        subGetAccountSummaryData()
+                        modSyreTec.subGetAccountSummaryData()
                     End If
                 End If
         End Select

@@ -65,7 +65,7 @@ Public Class frmBudget
 
             'Select all the payment transactions for the month
             daBudget = fcnBuildDataTable("Select * from BudgetDetail where (TransDate >= #" & cmbBudgetMonth.Text & _
-                                           "/1/" & cmbBudgetYear.Text & "# and TransDate <= #" & _
+                                           "/1/" & cmbBudgetYear.Text & "# and TransDate < #" & _
                                            DateAdd(DateInterval.Month, 1, CType(cmbBudgetMonth.Text & "/1/" & cmbBudgetYear.Text, Date)) & _
                                            "#) and TransType='Payment' Order by AccountRegister.Category, SplitEntry.Category")
 
@@ -217,7 +217,7 @@ Public Class frmBudget
                 daBudget = fcnBuildDataTable("Select * from BudgetDetail where (AccountRegister.Category='" & strCategory & _
                                              "' or SplitEntry.Category='" & strCategory & _
                                              "') and TransType='Payment' and (TransDate >= #" & cmbBudgetMonth.Text & _
-                                             "/1/" & cmbBudgetYear.Text & "# and TransDate <= #" & _
+                                             "/1/" & cmbBudgetYear.Text & "# and TransDate < #" & _
                                              DateAdd(DateInterval.Month, 1, CType(cmbBudgetMonth.Text & "/1/" & cmbBudgetYear.Text, Date)) & _
                                              "#) Order by TransDate,AccountRegister.Description")
 

@@ -1530,6 +1530,8 @@ Partial Class frmCheckRegister
         Me.TransDate.HeaderText = "Date"
         Me.TransDate.Name = "TransDate"
         Me.TransDate.ReadOnly = True
+        ' Mono raises no SortCompare; its own sort compares cells as dates only when their ValueType is Date.
+        Me.TransDate.CellTemplate.ValueType = GetType(Date)
         '
         'colCategory
         '

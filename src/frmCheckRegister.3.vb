@@ -81,32 +81,35 @@ Partial Public Class frmCheckRegister
 
         'add row to datatgrid
         If btnPaymentAddUpdate.Text = "&Add" Then
-            ' The grid row is built from the form controls, not from the saved DataRow, which has
-            ' already been disposed.
-            grdCheckRegister.Rows.Add()
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = lngPaymentGUID
-            ' Future-dated payments show "Pending" in the grid. The saved ZalledorTransaction still
-            ' holds the check number or payment type.
-            If CDate(datepickPayment.Text) > Now() Then
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = "Pending"
-            Else
-                If cmbPaymentType.Text = "Check" Then
-                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = txtCheckNumber.Text
+            ' A payment dated before the view's start is counted in the balance brought forward.
+            If cmbRegisterView.Text = "Full Account" Or DateDiff(DateInterval.Day, datetimeRegisterView.Value, datepickPayment.Value) >= 0 Then
+                ' The grid row is built from the form controls, not from the saved DataRow, which has
+                ' already been disposed.
+                grdCheckRegister.Rows.Add()
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = lngPaymentGUID
+                ' Future-dated payments show "Pending" in the grid. The saved ZalledorTransaction still
+                ' holds the check number or payment type.
+                If CDate(datepickPayment.Text) > Now() Then
+                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = "Pending"
                 Else
-                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = cmbPaymentType.Text
+                    If cmbPaymentType.Text = "Check" Then
+                        grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = txtCheckNumber.Text
+                    Else
+                        grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = cmbPaymentType.Text
+                    End If
                 End If
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("TransDate").Value = datepickPayment.Value
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("colCategory").Value = cmbPaymentCategory.Text
+                If cmbPaymentRecurring.Text.Length > 0 Then
+                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Description").Value = cmbPaymentRecurring.Text
+                Else
+                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Description").Value = cmbPaymentDescription.Text
+                End If
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("DebitAmount").Value = FormatCurrency(txtPaymentAmount.Text, 2)
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = chkPaymentReconciled.Checked
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("colVoid").Value = chkPaymentVoid.Checked.ToString
+                subSetRowBackColor(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1))
             End If
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("TransDate").Value = datepickPayment.Value
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("colCategory").Value = cmbPaymentCategory.Text
-            If cmbPaymentRecurring.Text.Length > 0 Then
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Description").Value = cmbPaymentRecurring.Text
-            Else
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Description").Value = cmbPaymentDescription.Text
-            End If
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("DebitAmount").Value = FormatCurrency(txtPaymentAmount.Text, 2)
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = chkPaymentReconciled.Checked.ToString
-            grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("colVoid").Value = chkPaymentVoid.Checked.ToString
-            subSetRowBackColor(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1))
         Else
             'Update row in data grid
             Dim iIndex As Integer
@@ -126,7 +129,7 @@ Partial Public Class frmCheckRegister
                     grdCheckRegister.Rows(iIndex).Cells("colCategory").Value = cmbPaymentCategory.Text
                     grdCheckRegister.Rows(iIndex).Cells("Description").Value = cmbPaymentDescription.Text
                     grdCheckRegister.Rows(iIndex).Cells("DebitAmount").Value = FormatCurrency(txtPaymentAmount.Text, 2)
-                    grdCheckRegister.Rows(iIndex).Cells("Reconciled").Value = chkPaymentReconciled.Checked.ToString
+                    grdCheckRegister.Rows(iIndex).Cells("Reconciled").Value = chkPaymentReconciled.Checked
                     grdCheckRegister.Rows(iIndex).Cells("colVoid").Value = chkPaymentVoid.Checked.ToString
                     subSetRowBackColor(grdCheckRegister.Rows(iIndex))
                     Exit For

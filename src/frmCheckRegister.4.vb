@@ -290,7 +290,7 @@ Partial Public Class frmCheckRegister
                     grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Description").Value = cmbDepositDescription.Text
                 End If
                 grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("CreditAmount").Value = FormatCurrency(txtDepositAmount.Text, 2)
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = chkDepositReconciled.Checked.ToString
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = chkDepositReconciled.Checked
                 subSetRowBackColor(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1))
             End If
         Else
@@ -306,7 +306,7 @@ Partial Public Class frmCheckRegister
                     grdCheckRegister.Rows(intLoop).Cells("colCategory").Value = cmbDepositCategory.Text
                     grdCheckRegister.Rows(intLoop).Cells("Description").Value = cmbDepositDescription.Text
                     grdCheckRegister.Rows(intLoop).Cells("CreditAmount").Value = FormatCurrency(txtDepositAmount.Text, 2)
-                    grdCheckRegister.Rows(intLoop).Cells("Reconciled").Value = chkDepositReconciled.Checked.ToString
+                    grdCheckRegister.Rows(intLoop).Cells("Reconciled").Value = chkDepositReconciled.Checked
                     subSetRowBackColor(grdCheckRegister.Rows(intLoop))
                     Exit For
                 End If

@@ -387,9 +387,11 @@ Partial Public Class frmCheckRegister
                 lngTransferGUID = fcnPerformTransfer(strSQLAccountRegister & lngCurrentAcctGUID & ") Order by GUID", cmbTransferAccount.Text, lngOtherAcctGUID, mdiMain.cmbCurrentAccount.Text, lngCurrentAcctGUID, False)
             End If
             If lngTransferGUID > 0 Then
-                grdCheckRegister.Rows.Add()
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = lngTransferGUID
-                subShowTransferRow(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1), bTransferTo)
+                If cmbRegisterView.Text = "Full Account" Or DateDiff(DateInterval.Day, datetimeRegisterView.Value, datepickTransfer.Value) >= 0 Then
+                    grdCheckRegister.Rows.Add()
+                    grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = lngTransferGUID
+                    subShowTransferRow(grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1), bTransferTo)
+                End If
                 subReSortCheckRegister()
                 subUpdateBalanceAndTotals(lngOtherAcctGUID, True)
                 mdiMain.stsStatusMessage.Text = "Transfer Added"
@@ -442,7 +444,7 @@ Partial Public Class frmCheckRegister
         rowRegister.Cells("Description").Value = If(bTransferTo, "Transfer to - ", "Transfer from - ") & cmbTransferAccount.Text
         rowRegister.Cells(If(bTransferTo, "DebitAmount", "CreditAmount")).Value = FormatCurrency(txtTransferAmount.Text, 2)
         rowRegister.Cells(If(bTransferTo, "CreditAmount", "DebitAmount")).Value = Nothing
-        rowRegister.Cells("Reconciled").Value = chkTransferReconciled.Checked.ToString
+        rowRegister.Cells("Reconciled").Value = chkTransferReconciled.Checked
         subSetRowBackColor(rowRegister)
     End Sub
 

@@ -119,7 +119,7 @@ Partial Public Class frmCheckRegister
                 cmbDepositCategory.Text = dtRecData.Rows(0).Item("Category")
                 txtDepositNotes.Text = dtRecData.Rows(0).Item("ZalledorComments")
                 txtDepositAmount.Text = FormatCurrency((dtRecData.Rows(0).Item("Amount")), 2)
-                chkPaymentTaxItem.Checked = CBool(dtRecData.Rows(0).Item("TaxItem"))
+                chkDepositTaxItem.Checked = CBool(dtRecData.Rows(0).Item("TaxItem"))
             End If
 
             dtRecData.Dispose()

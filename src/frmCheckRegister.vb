@@ -82,7 +82,8 @@ Partial Public Class frmCheckRegister
                 ElseIf dtAccountData.Rows(i).Item("CreditAmount").ToString.Length > 0 Then
                     grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("CreditAmount").Value = FormatCurrency(dtAccountData.Rows(i).Item("CreditAmount").ToString)
                 End If
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = dtAccountData.Rows(i).Item("Reconciled").ToString
+                ' A Boolean, not its text: Mono's check box cell draws only a Boolean as ticked.
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = dtAccountData.Rows(i).Item("Reconciled")
                 grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("colVoid").Value = dtAccountData.Rows(i).Item("Void").ToString
                 ' Reconciled rows are hidden only in the normal register view; search results
                 ' always show them. Visible is set both ways, so rows are shown again when the
@@ -105,7 +106,7 @@ Partial Public Class frmCheckRegister
                     ' column.
                     grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("DebitAmount").Value = FormatCurrency(dtAccountData.Rows(i).Item("CreditAmount").ToString)
                 End If
-                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = dtAccountData.Rows(i).Item("PaymentReconciled").ToString
+                grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = dtAccountData.Rows(i).Item("PaymentReconciled")
                 If chkUnreconciled.Checked = True And bQueryFromSearch = False Then
                     If grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("Reconciled").Value = True Then
                         grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Visible = False

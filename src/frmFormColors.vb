@@ -50,7 +50,7 @@ Public Class frmFormColors
         subSaveBackColors()
         subSetBackColor()
 
-        frmAccounts.subGetAccountSummaryData()
+        modSyreTec.subGetAccountSummaryData()
 
         Cursor.Current = Cursors.Default
 

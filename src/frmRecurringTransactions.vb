@@ -384,6 +384,7 @@ Public Class frmRecurringTransactions
             tblAuto.Dispose()
             tblAuto = Nothing
             subUpdateAccountSummary(mdiMain.lblCurrentAcctGUID.Text)
+            subUpdateSummaryTotals()
             If frmCheckRegister.cmbRegisterView.Text = "Full Account" Then
                 Call frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.cmbCurrentAccount.SelectedValue & " or PaymentAcctGUID=" & mdiMain.cmbCurrentAccount.SelectedValue & ")", False)
             Else

@@ -186,14 +186,6 @@ Public Class frmRestore
         Dim dtblRestoreTable As DataTable
         Dim datatblActiveTable As DataTable
 
-        ' Restore a single account from the selected backup file:
-        ' First, delete all transaction data from the current database for the Account selected
-        'Delete from transaction data from the current db:
-        subDeleteAccountData("Delete from AccountRegister Where AcctGUID=" & lngAccountToRestore & " and TransType<>'Transfer'", _
-                             "AccountRegister")
-        subDeleteAccountData("Delete from SplitEntry Where AcctGUID=" & lngAccountToRestore, "SplitEntry")
-        subDeleteAccountData("Delete from RecurringTransactions Where AcctGUID=" & lngAccountToRestore, "RecurringTransactions")
-
         ' Now open the backup file:
         Me.connRestore = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strZalledorDataLocation & _
                                                                            "\Backups\" & Me.lstvwRestoreFileList.SelectedItems(0).Text & _
@@ -247,6 +239,14 @@ Public Class frmRestore
             End If
 
         End If
+
+        ' Restore a single account from the selected backup file:
+        ' First, delete all transaction data from the current database for the Account selected
+        'Delete from transaction data from the current db:
+        subDeleteAccountData("Delete from AccountRegister Where AcctGUID=" & lngActiveGUID & " and TransType<>'Transfer'", _
+                             "AccountRegister")
+        subDeleteAccountData("Delete from SplitEntry Where AcctGUID=" & lngActiveGUID, "SplitEntry")
+        subDeleteAccountData("Delete from RecurringTransactions Where AcctGUID=" & lngActiveGUID, "RecurringTransactions")
 
         ' Transactions and Register Table:
         dtblRestoreTable = fcnBuildRestoreTable("Select * from AccountRegister Where AcctGUID=" & lngBackupGUID & _

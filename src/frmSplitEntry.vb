@@ -19,8 +19,9 @@ Public Class frmSplitEntry
 
         datatblCategories = fcnBuildDataTable("Select CategoryDescription from Categories Order by CategoryDescription")
         ' No cell is being edited while the list fills: Mono refreshes an open combo editor with no
-        ' selection by looking up Nothing, which throws.
-        grdSplitEntry.CurrentCell = Nothing
+        ' selection by looking up Nothing, which throws. The edit is cancelled, not committed: the
+        ' editor opened before the list was filled and shows no category.
+        grdSplitEntry.CancelEdit()
 
         For Each datarowCategories In datatblCategories.Rows
             colSplitCategory.Items.Add(datarowCategories.Item("CategoryDescription"))
@@ -33,6 +34,8 @@ Public Class frmSplitEntry
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
+        ' Mono raises CellValidated before it stores the typed amount, so the total is taken again here.
+        subCalculateSplitTotal()
         ' The shared table is rebuilt from the grid on every save, so earlier split lines are
         ' replaced rather than appended.
         datatblSplitEntry.Rows.Clear()

@@ -14,20 +14,25 @@ Public Class AccountTests
     Public Sub AnAccountIsEditedClosedAndDeleted()
         Run(Sub()
                 FirstStart()
+                CreateAccount("Shut", "Savings", "1")
                 CreateAccount("Old", "Savings", "10")
                 Dim grdSummary As DataGridView = Forms.frmAccounts.grdSummary
-                Answer("frmManageAccount", Sub(formAnswer)
-                                               CType(formAnswer, frmManageAccount).txtAcctName.Text = "Older"
-                                               CType(formAnswer, frmManageAccount).chkClosed.Checked = True
-                                               CType(formAnswer, frmManageAccount).btnUpdateAccount.PerformClick()
-                                           End Sub)
-                ClickContent(grdSummary, "colEdit", RowIndex(grdSummary, "colAcctName", "Old"))
+                For Each strName As String In {"Shut", "Old"}
+                    Answer("frmManageAccount", Sub(formAnswer)
+                                                   CType(formAnswer, frmManageAccount).txtAcctName.Text &= "er"
+                                                   CType(formAnswer, frmManageAccount).chkClosed.Checked = True
+                                                   CType(formAnswer, frmManageAccount).btnUpdateAccount.PerformClick()
+                                               End Sub)
+                    ClickContent(grdSummary, "colEdit", RowIndex(grdSummary, "colAcctName", strName))
+                Next
                 Dim iClosed As Integer = RowIndex(grdSummary, "colAcctName", "Older")
-                Assert.Equal("Closed", grdSummary.Rows(iClosed - 1).Cells("colType").Value)
+                Assert.Equal("Closed", grdSummary.Rows(RowIndex(grdSummary, "colAcctName", "Shuter") - 1).Cells("colType").Value)
                 Assert.Equal("Delete Account", grdSummary.Rows(iClosed).Cells("colRecBalance").Value)
                 ClickContent(grdSummary, "colRecBalance", iClosed)
-                Assert.Equal(0, fcnBuildDataTable("Select * from Accounts").Rows.Count)
-                Assert.Equal(0, grdSummary.RowCount)
+                Assert.Equal(1, fcnBuildDataTable("Select * from Accounts").Rows.Count)
+                Assert.Equal(2, grdSummary.RowCount)
+                ' A closed account is no current account to choose.
+                Assert.Equal(0, Forms.mdiMain.cmbCurrentAccount.Items.Count)
             End Sub)
     End Sub
 

@@ -31,13 +31,20 @@ Public Module Entry
                                         Dim iRow As Integer = grdSplit.Rows.Add()
                                         grdSplit.Rows(iRow).Cells("colSplitCategory").Value = strLine.Split(";"c)(0)
                                         grdSplit.Rows(iRow).Cells("colSplitDescription").Value = strLine.Split(";"c)(1)
-                                        grdSplit.Rows(iRow).Cells("colSplitAmount").Value = strLine.Split(";"c)(2)
+                                        TypeInCell(grdSplit, "colSplitAmount", iRow, strLine.Split(";"c)(2))
                                     Next
-                                    CType(formAnswer, frmSplitEntry).subCalculateSplitTotal()
                                     CType(formAnswer, frmSplitEntry).btnSave.PerformClick()
                                 End Sub)
         Forms.frmCheckRegister.tabctrlTransactions.SelectedTab = Forms.frmCheckRegister.tabPayment
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmCheckRegister.lnklblPaymentSplitEntry, {New LinkLabelLinkClickedEventArgs(Forms.frmCheckRegister.lnklblPaymentSplitEntry.Links(0))})
+    End Sub
+
+    ''' <summary>Types into a grid's cell as its user does: in the cell's editor, then on to the next row.</summary>
+    Public Sub TypeInCell(ByVal grd As DataGridView, ByVal strColumn As String, ByVal iRow As Integer, ByVal strText As String)
+        grd.CurrentCell = grd.Rows(iRow).Cells(strColumn)
+        grd.BeginEdit(True)
+        grd.EditingControl.Text = strText
+        grd.CurrentCell = grd.Rows(iRow + 1).Cells(strColumn)
     End Sub
 
     ''' <summary>The register's rows as "Description Debit Credit Balance", joined by "|".</summary>

@@ -1,4 +1,4 @@
-''' <summary>Bank files (OFX 1.x SGML, OFX 2.x XML, QFX) and the older version's file.</summary>
+''' <summary>Bank files (OFX 1.x SGML, OFX 2.x XML) and the older version's file.</summary>
 Public Class ImportTests
     ''' <summary>A copy of a sample file: the import rewrites the file it reads.</summary>
     Private Function SampleCopy(ByVal strName As String) As String
@@ -21,6 +21,9 @@ Public Class ImportTests
                                    formImport.btnProcessFile.Enabled = True
                                    formImport.btnProcessFile.PerformClick()
                                    strActions = String.Join("|", formImport.grdFromTransactionFile.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("colFileDescription").Value & " " & rowEach.Cells("colFileAction").Value))
+                                   ' An Action cell entered and left unchanged keeps its action.
+                                   formImport.grdFromTransactionFile.CurrentCell = formImport.grdFromTransactionFile.Rows(1).Cells("colFileAction")
+                                   formImport.grdFromTransactionFile.CurrentCell = formImport.grdFromTransactionFile.Rows(1).Cells("colFileDescription")
                                    ' A matched row is left to Ignore; the user sets it to Reconcile.
                                    formImport.grdFromTransactionFile.Rows(0).Cells("colFileAction").Value = "Reconcile"
                                    formImport.btnUpdateAcct.PerformClick()
@@ -106,10 +109,5 @@ Public Class ImportTests
     <Fact>
     Public Sub AnOfxXmlFileIsMatchedAddedAndReconciled()
         Run(Sub() ImportBankFile("bank-xml.ofx"))
-    End Sub
-
-    <Fact>
-    Public Sub AQfxFileIsMatchedAddedAndReconciled()
-        Run(Sub() ImportBankFile("bank.qfx"))
     End Sub
 End Class

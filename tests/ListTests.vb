@@ -56,6 +56,7 @@ Public Class ListTests
                 Assert.Equal(2, fcnBuildDataTable("Select * from AccountRegister where Description='Gym'").Rows.Count)
                 Assert.Equal(DateAdd(DateInterval.Month, 2, DateAdd(DateInterval.Day, -40, Today)), fcnBuildDataTable("Select TransDate from RecurringTransactions").Rows(0)(0))
                 Assert.Equal("$440.00", Forms.mdiMain.lblCurrentBalance.Text)
+                Assert.Equal("440", Forms.frmAccounts.grdSummary.Rows(RowIndex(Forms.frmAccounts.grdSummary, "colAcctName", "Total:")).Cells("colBalance").Value)
                 AddRecurring("Phone", "20", DateAdd(DateInterval.Day, 3, Today), False)
                 Assert.Equal("Phone", Forms.mdiMain.lstvwPayRecurring.Items(0).Text)
                 With Forms.frmRecurringTransactions

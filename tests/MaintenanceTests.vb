@@ -58,6 +58,9 @@ Public Class MaintenanceTests
                 CreateAccount("Spare", "Savings", "1")
                 ChooseAccount("Main")
                 AddPayment("Later", "5")
+                ' Numbers differ from file to file: here Main is 7, and the backup's 1 is no account.
+                subDeleteAccountData("Update Accounts Set GUID=7 where AcctName='Main'", "Accounts")
+                subDeleteAccountData("Update AccountRegister Set AcctGUID=7", "AccountRegister")
                 ' The backup keeps the password it was made with, so the restore asks for it.
                 AnswerSetPassword("new")
                 Forms.mdiMain.mnuChangePassword.PerformClick()

@@ -107,6 +107,13 @@ Public Class RegisterTests
                     AnswerMessage("Yes")
                     .btnTransferDelete.PerformClick()
                     Assert.Equal({"$100.00", "$50.00"}, {Summary("Main"), Summary("Other")})
+                    .btnTransferNew.PerformClick()
+                    .cmbTransferAccount.SelectedIndex = .cmbTransferAccount.FindStringExact("Main")
+                    .txtTransferAmount.Text = "10"
+                    .datepickTransfer.Value = DateAdd(DateInterval.Month, -2, Today)
+                    .btnTransferAddUpdate.PerformClick()
+                    Assert.Equal("", RegisterRows())
+                    Assert.Equal("$60.00", Forms.mdiMain.lblCurrentBalance.Text)
                 End With
             End Sub)
     End Sub
@@ -122,11 +129,15 @@ Public Class RegisterTests
                 SplitPayment("Food;Bread;12.50", "Fuel;Gas;30")
                 Assert.Equal({"Split Transaction", "$42.50"}, {Forms.frmCheckRegister.cmbPaymentCategory.Text, Forms.frmCheckRegister.txtPaymentAmount.Text})
                 AddPayment("Store", "")
-                Dim datatblSplit As DataTable = fcnBuildDataTable("Select Category,Description,Amount from SplitEntry Order by GUID")
-                Assert.Equal("Food Bread 12.5|Fuel Gas 30", String.Join("|", datatblSplit.Rows.Cast(Of DataRow).Select(Function(rowEach) String.Join(" ", rowEach.ItemArray))))
+                Dim SplitLines = Function() String.Join("|", fcnBuildDataTable("Select Category,Description,Amount from SplitEntry Order by GUID").Rows.Cast(Of DataRow).Select(Function(rowEach) String.Join(" ", rowEach.ItemArray)))
+                Assert.Equal("Food Bread 12.5|Fuel Gas 30", SplitLines())
                 Assert.Equal("Store $42.50  $57.50", RegisterRows())
                 ClickContent(Forms.frmCheckRegister.grdCheckRegister, "Description", 0)
                 Assert.True(Forms.frmCheckRegister.lblPaymentSplitTransaction.Visible)
+                ' Reopened and saved unchanged, the split keeps its lines.
+                SplitPayment()
+                Forms.frmCheckRegister.btnPaymentAddUpdate.PerformClick()
+                Assert.Equal("Food Bread 12.5|Fuel Gas 30", SplitLines())
             End Sub)
     End Sub
 
@@ -155,11 +166,48 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub AReloadedRegisterIsInDateOrderWithItsReconciledRowsTicked()
+        Run(Sub()
+                StartWithAccounts("Checking")
+                Forms.frmCheckRegister.cmbRegisterView.Text = "Full Account"
+                AddPayment("Later", "10", dateWhen:=#12/14/2026#)
+                AddPayment("Earlier", "5", dateWhen:=#12/5/2026#)
+                ClickCell(Forms.frmCheckRegister.grdCheckRegister, "Reconciled", RowIndex(Forms.frmCheckRegister.grdCheckRegister, "Description", "Earlier"))
+                Reload()
+                Assert.Equal("Earlier $5.00  $95.00|Later $10.00  $85.00", RegisterRows())
+                Assert.Equal({True, False}, Forms.frmCheckRegister.grdCheckRegister.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("Reconciled").Value))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARecurringDepositKeepsItsTaxItemWhenEntered()
+        Run(Sub()
+                StartWithAccounts("Savings")
+                Open(Forms.frmRecurringTransactions)
+                With Forms.frmRecurringTransactions
+                    .rdoRecurringTransDeposit.Checked = True
+                    .cmbRecurringTransDescription.Text = "Rent In"
+                    .txtRecurringTransAmount.Text = "300"
+                    .chkRecurringTransTaxItem.Checked = True
+                    .btnRecurringTransAddUpdate.PerformClick()
+                End With
+                With Forms.frmCheckRegister
+                    .tabctrlTransactions.SelectedTab = .tabDeposit
+                    .cmbDepositRecurring.SelectedIndex = .cmbDepositRecurring.FindStringExact("Rent In")
+                    .btnDepositAddUpdate.PerformClick()
+                End With
+                Assert.Equal(True, fcnBuildDataTable("Select TaxItem from AccountRegister where Description='Rent In'").Rows(0)(0))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheViewPeriodSearchAndDeleteAllChangeWhatTheRegisterShows()
         Run(Sub()
                 StartWithAccounts("Checking")
                 AddPayment("Old", "10", dateWhen:=DateAdd(DateInterval.Month, -2, Today))
                 AddPayment("New", "5")
+                ' In the 1 Month view a payment before the view is only in the balance brought forward.
+                Assert.Equal("New $5.00  $85.00", RegisterRows())
                 With Forms.frmCheckRegister
                     .cmbRegisterView.Text = "Full Account"
                     Assert.Equal("Old $10.00  $90.00|New $5.00  $85.00", RegisterRows())

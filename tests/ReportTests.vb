@@ -53,6 +53,8 @@ Public Class ReportTests
     Public Sub TheBudgetComparesEachGoalWithTheMonthsPayments()
         Run(Sub()
                 StartWithAMonthOfEntries()
+                ' The next month's first day is not in this month.
+                AddPayment("Later", "7", strCategory:="Food", dateWhen:=DateAdd(DateInterval.Month, 1, DateSerial(Today.Year, Today.Month, 1)))
                 Open(Forms.frmBudget)
                 With Forms.frmBudget
                     .cmbBudgetMonth.Text = Today.Month.ToString
