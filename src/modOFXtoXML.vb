@@ -680,6 +680,8 @@ Module modOFXtoXML
             'dgvFileTransaction is the copy of the transaction in the transaction file
             dgvFileTransaction = frmOFXImport.grdFromTransactionFile.Rows(frmOFXImport.grdFromTransactionFile.RowCount - 1)
             dgvFileTransaction.Cells("colFileAction").Value = "Add"
+            ' Mono opens the current Action cell's editor as the row is added, still blank: dropped, not committed.
+            frmOFXImport.grdFromTransactionFile.CancelEdit()
             dgvFileTransaction.Cells("colFileCategory").Value = "(Unspecified)"
             dgvFileTransaction.Cells("colFileTransaction").Value = "ATM"
             For Each xmlTransDetail In nodeBankCC

@@ -20,10 +20,9 @@ Public Class ImportTests
                                    formImport.lblInputFile.Text = strPath
                                    formImport.btnProcessFile.Enabled = True
                                    formImport.btnProcessFile.PerformClick()
-                                   strActions = String.Join("|", formImport.grdFromTransactionFile.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("colFileDescription").Value & " " & rowEach.Cells("colFileAction").Value))
-                                   ' An Action cell entered and left unchanged keeps its action.
-                                   formImport.grdFromTransactionFile.CurrentCell = formImport.grdFromTransactionFile.Rows(1).Cells("colFileAction")
+                                   ' The current Action cell left unchanged keeps its action.
                                    formImport.grdFromTransactionFile.CurrentCell = formImport.grdFromTransactionFile.Rows(1).Cells("colFileDescription")
+                                   strActions = String.Join("|", formImport.grdFromTransactionFile.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("colFileDescription").Value & " " & rowEach.Cells("colFileAction").Value))
                                    ' A matched row is left to Ignore; the user sets it to Reconcile.
                                    formImport.grdFromTransactionFile.Rows(0).Cells("colFileAction").Value = "Reconcile"
                                    formImport.btnUpdateAcct.PerformClick()
