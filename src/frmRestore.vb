@@ -165,10 +165,9 @@ Public Class frmRestore
                      MsgBoxStyle.OkOnly, "Restart SyreTec")
 
                 Cursor.Current = Cursors.Default
-                Me.Close()
-
-                mdiMain.Close()
-                mdiMain.Dispose()
+                ' The main form closes when this dialog returns Abort: Mono ignores a close request to
+                ' a form that an open dialog disables.
+                Me.DialogResult = Windows.Forms.DialogResult.Abort
             End If
         End If
     End Sub
@@ -462,10 +461,9 @@ Public Class frmRestore
                        MsgBoxStyle.OkOnly, "Restart SyreTec")
 
                 Cursor.Current = Cursors.Default
-                Me.Close()
-
-                mdiMain.Close()
-                mdiMain.Dispose()
+                ' The main form closes when this dialog returns Abort: Mono ignores a close request to
+                ' a form that an open dialog disables.
+                Me.DialogResult = Windows.Forms.DialogResult.Abort
 
             End If
         End If

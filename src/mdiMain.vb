@@ -91,6 +91,8 @@ Public Class mdiMain
         subLoadActivateChildForm(frmTaxes, frmTaxes.Text) 'Returns a form in a child form
     End Sub
     Private Sub mdiMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The tray icon goes while the window system still runs: Mono otherwise takes it down at exit and hangs.
+        systrayZalledor.Dispose()
 
         'Save main form settings
         subSaveMainFormInfo(Me, frmCheckRegister.grdCheckRegister, frmSpending.grdSpendingPayments, _
@@ -429,7 +431,8 @@ Public Class mdiMain
     End Sub
 
     Private Sub mnusubmnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnusubmnuRestore.Click
-        frmRestore.ShowDialog()
+        ' A restore that needs a restart returns Abort, and the program ends.
+        If frmRestore.ShowDialog() = Windows.Forms.DialogResult.Abort Then Me.Close()
 
     End Sub
 

@@ -95,6 +95,11 @@ Public Class ListTests
                 Assert.Equal(Today, dateTestDate)
                 Forms.mdiMain.subBillReminderPopUp()
                 Assert.Equal("Phone", strBills)
+                ' Exit from the tray's menu closes the program and takes the tray icon down with it.
+                Dim formMain As mdiMain = Forms.mdiMain
+                formMain.systrayClose.PerformClick()
+                Assert.True(formMain.IsDisposed)
+                Assert.Null(formMain.systrayZalledor.Site)
             End Sub)
     End Sub
 End Class

@@ -41,11 +41,15 @@ Public Class MaintenanceTests
         Run(Sub()
                 StartAndBackUp()
                 AddPayment("Later", "5")
+                Dim formMain As mdiMain = Forms.mdiMain
                 Restore(Sub(formRestore)
                             formRestore.rdoFullSystem.Checked = True
                             formRestore.btnRestoreFullSystem.PerformClick()
                         End Sub)
-                Assert.False(Forms.mdiMain.Visible)
+                ' The program ends: the main form closed, letting go of the database and the tray icon.
+                Assert.Null(connZalledor)
+                Assert.True(formMain.IsDisposed)
+                Assert.Null(formMain.systrayZalledor.Site)
                 Restart("secret")
                 Assert.Equal("Kept", String.Join("|", fcnBuildDataTable("Select Description from AccountRegister").Rows.Cast(Of DataRow).Select(Function(rowEach) rowEach(0))))
             End Sub)
