@@ -107,7 +107,7 @@ Partial Class frmCategories
         Me.lblBudgetedDifference.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblBudgetedDifference.Location = New System.Drawing.Point(132, 113)
         Me.lblBudgetedDifference.Name = "lblBudgetedDifference"
-        Me.lblBudgetedDifference.Size = New System.Drawing.Size(81, 12)
+        Me.lblBudgetedDifference.Size = New System.Drawing.Size(81, 13)
         Me.lblBudgetedDifference.TabIndex = 38
         Me.lblBudgetedDifference.Text = "$0.00"
         Me.lblBudgetedDifference.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -127,7 +127,7 @@ Partial Class frmCategories
         Me.lblBudgetedDepositTotal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblBudgetedDepositTotal.Location = New System.Drawing.Point(132, 78)
         Me.lblBudgetedDepositTotal.Name = "lblBudgetedDepositTotal"
-        Me.lblBudgetedDepositTotal.Size = New System.Drawing.Size(81, 12)
+        Me.lblBudgetedDepositTotal.Size = New System.Drawing.Size(81, 13)
         Me.lblBudgetedDepositTotal.TabIndex = 36
         Me.lblBudgetedDepositTotal.Text = "$0.00"
         Me.lblBudgetedDepositTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -147,7 +147,7 @@ Partial Class frmCategories
         Me.lblBudgetedPaymentsTotal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblBudgetedPaymentsTotal.Location = New System.Drawing.Point(132, 95)
         Me.lblBudgetedPaymentsTotal.Name = "lblBudgetedPaymentsTotal"
-        Me.lblBudgetedPaymentsTotal.Size = New System.Drawing.Size(81, 12)
+        Me.lblBudgetedPaymentsTotal.Size = New System.Drawing.Size(81, 13)
         Me.lblBudgetedPaymentsTotal.TabIndex = 34
         Me.lblBudgetedPaymentsTotal.Text = "$0.00"
         Me.lblBudgetedPaymentsTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight

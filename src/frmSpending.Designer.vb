@@ -116,7 +116,7 @@ Partial Class frmSpending
         '
         Me.lblBudgetDifference.Location = New System.Drawing.Point(71, 54)
         Me.lblBudgetDifference.Name = "lblBudgetDifference"
-        Me.lblBudgetDifference.Size = New System.Drawing.Size(67, 11)
+        Me.lblBudgetDifference.Size = New System.Drawing.Size(67, 13)
         Me.lblBudgetDifference.TabIndex = 27
         Me.lblBudgetDifference.Text = "$0.00"
         Me.lblBudgetDifference.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -134,7 +134,7 @@ Partial Class frmSpending
         '
         Me.lblBudgetDepositTotals.Location = New System.Drawing.Point(71, 17)
         Me.lblBudgetDepositTotals.Name = "lblBudgetDepositTotals"
-        Me.lblBudgetDepositTotals.Size = New System.Drawing.Size(67, 11)
+        Me.lblBudgetDepositTotals.Size = New System.Drawing.Size(67, 13)
         Me.lblBudgetDepositTotals.TabIndex = 25
         Me.lblBudgetDepositTotals.Text = "$0.00"
         Me.lblBudgetDepositTotals.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -152,7 +152,7 @@ Partial Class frmSpending
         '
         Me.lblBudgetPaymentTotals.Location = New System.Drawing.Point(71, 35)
         Me.lblBudgetPaymentTotals.Name = "lblBudgetPaymentTotals"
-        Me.lblBudgetPaymentTotals.Size = New System.Drawing.Size(67, 11)
+        Me.lblBudgetPaymentTotals.Size = New System.Drawing.Size(67, 13)
         Me.lblBudgetPaymentTotals.TabIndex = 24
         Me.lblBudgetPaymentTotals.Text = "$0.00"
         Me.lblBudgetPaymentTotals.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -730,6 +730,7 @@ Public Class mdiMain
 
     Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
         Dim strActiveMDIChild As String
+        Dim controllerDocument As Printing.PrintController = Nothing
         'reset the pointer to the first record in the grid
         'Set the document name to how it shows up in the status stip when
         'it is printing
@@ -752,6 +753,7 @@ Public Class mdiMain
                 frmCheckRegister.printdocCheckRegister.DocumentName = "Account Register"
                 frmCheckRegister.printdocCheckRegister.DefaultPageSettings.Margins.Left = 50
                 frmCheckRegister.printdocCheckRegister.DefaultPageSettings.Margins.Top = 50
+                controllerDocument = frmCheckRegister.printdocCheckRegister.PrintController
                 'Show the print previw by first setting the document
                 prntPreview.Document = frmCheckRegister.printdocCheckRegister
                 'then show
@@ -764,6 +766,7 @@ Public Class mdiMain
                 frmTaxes.printdocTaxes.DocumentName = "SyreTec Taxes"
                 frmTaxes.printdocTaxes.DefaultPageSettings.Margins.Left = 50
                 frmTaxes.printdocTaxes.DefaultPageSettings.Margins.Top = 50
+                controllerDocument = frmTaxes.printdocTaxes.PrintController
                 'Show the print previw by first setting the document
                 prntPreview.Document = frmTaxes.printdocTaxes
                 'then show
@@ -773,6 +776,8 @@ Public Class mdiMain
                 MsgBox("You must select a printable page")
 
         End Select
+        ' Mono's preview leaves its own print controller on the document, where .NET puts the document's back.
+        If prntPreview.Document IsNot Nothing Then prntPreview.Document.PrintController = controllerDocument
         prntPreview.Dispose()
     End Sub
 

@@ -9,6 +9,16 @@ Public Class PrintTests
         iPages += 1
     End Sub
 
+    ''' <summary>Whether cups-pdf writes a job into the user's PDF folder (under the passwd home) within 20 s.</summary>
+    Private Function PrintedSince(ByVal dateStart As Date) As Boolean
+        Dim strFolder As String = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(strEntry) strEntry.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        For iTry As Integer = 1 To 80
+            If IO.Directory.Exists(strFolder) AndAlso IO.Directory.GetFiles(strFolder, "*.pdf").Any(Function(strFile) IO.File.GetLastWriteTime(strFile) >= dateStart) Then Return True
+            Threading.Thread.Sleep(250)
+        Next
+        Return False
+    End Function
+
     <Fact>
     Public Sub TheRegisterIsPreviewedAndPrintedAndTheTaxesPrinted()
         Run(Sub()
@@ -26,8 +36,11 @@ Public Class PrintTests
                 Forms.mdiMain.mnuPrintPreview.PerformClick()
                 Assert.Equal(2, iPages)
                 Answer("DialogForm", Sub(formAnswer) formAnswer.AcceptButton.PerformClick())
+                Dim dateStart As Date = Now
                 Forms.mdiMain.mnuPrint.PerformClick()
                 Assert.Equal(4, iPages)
+                ' A print after a preview reaches the printer.
+                Assert.True(PrintedSince(dateStart))
                 Open(Forms.frmTaxes)
                 Forms.frmTaxes.cmbTaxYear.Text = Today.Year.ToString
                 Forms.frmTaxes.btnShowTaxItems.PerformClick()
