@@ -5,8 +5,8 @@ Public Class ListViewItemComparer
     Implements IComparer
     Private iColumn As Integer
 
-    Public Sub New(ByVal column As Integer)
-        iColumn = column
+    Public Sub New(ByVal iColumn As Integer)
+        Me.iColumn = iColumn
     End Sub
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare

@@ -4,6 +4,8 @@
 ''' </summary>
 Public Module App
     Public ReadOnly strDataFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "SyreTecTests", "Data")
+    ''' <summary>What the evaluation dialog of the last start showed.</summary>
+    Public strEvaluationShown As String
 
     Friend ReadOnly Property Forms As Global.SyreTec.My.MyProject.MyForms
         Get
@@ -21,7 +23,11 @@ Public Module App
                                                  CType(formAnswer, frmSetZalledorDataLocation).btnSaveLocation.PerformClick()
                                              End Sub)
         AnswerSetPassword(strPassword)
-        Answer("frmRegister", Sub(formAnswer) CType(formAnswer, frmRegister).btnContinue.PerformClick())
+        strEvaluationShown = Nothing
+        Answer("frmRegister", Sub(formAnswer)
+                                  strEvaluationShown = CType(formAnswer, frmRegister).lblEval.Text
+                                  CType(formAnswer, frmRegister).btnContinue.PerformClick()
+                              End Sub)
         Forms.mdiMain.Show()
     End Sub
 

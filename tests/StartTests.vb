@@ -6,6 +6,7 @@ Public Class StartTests
                 Assert.True(IO.File.Exists(IO.Path.Combine(strDataFolder, "SyreTec.zalledor")))
                 Assert.Contains(Forms.frmAccounts, Forms.mdiMain.MdiChildren)
                 Assert.False(Forms.frmSplashScreen.Visible)
+                Assert.Equal("Evaluation period: 30 days remaining.", strEvaluationShown)
                 Assert.Empty(Messages)
             End Sub)
     End Sub

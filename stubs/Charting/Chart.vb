@@ -6,30 +6,21 @@ Imports System.Collections.ObjectModel
 Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
     Public Enum BorderSkinStyle
-        None
         Emboss
     End Enum
     Public Enum Docking
-        Top
-        Right
         Bottom
-        Left
     End Enum
     Public Enum DateTimeIntervalType
         Auto
     End Enum
     Public Enum ScrollBarButtonStyles
-        None
         SmallScroll
     End Enum
     Public Enum IntervalAutoMode
-        FixedCount
         VariableCount
     End Enum
     Public Enum TickMarkStyle
-        None
-        OutsideArea
-        InsideArea
         AcrossAxis
     End Enum
 

@@ -9,10 +9,10 @@ Namespace Global.ADOX
         ''' </summary>
         Public Function Create(ByVal ConnectString As String) As Object
             Dim connNew As New System.Data.OleDb.OleDbConnection(ConnectString)
-            If IO.File.Exists(connNew.FilePath) Then Throw New InvalidOperationException("Database already exists.")
-            connNew.OpenFile()
-            connNew.ExecuteSqlite("CREATE TABLE " & System.Data.OleDb.OleDbConnection.PASSWORDTABLE & " (Password TEXT)")
-            connNew.ExecuteSqlite("INSERT INTO " & System.Data.OleDb.OleDbConnection.PASSWORDTABLE & " VALUES (?)", connNew.Password)
+            If IO.File.Exists(connNew.strFilePath) Then Throw New InvalidOperationException("Database already exists.")
+            connNew.subOpenFile()
+            connNew.fcnExecuteSqlite("CREATE TABLE " & System.Data.OleDb.OleDbConnection.PASSWORDTABLE & " (Password TEXT)")
+            connNew.fcnExecuteSqlite("INSERT INTO " & System.Data.OleDb.OleDbConnection.PASSWORDTABLE & " VALUES (?)", connNew.strPassword)
             connNew.Close()
             Return connNew
         End Function

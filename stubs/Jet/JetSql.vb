@@ -26,7 +26,7 @@ Namespace Global.System.Data.OleDb
 
             matchStatement = regexCreateTable.Match(strSql)
             If matchStatement.Success Then
-                connJet.ExecuteSqlite(regexTextType.Replace(strSql, "$1 COLLATE NOCASE"))
+                connJet.fcnExecuteSqlite(regexTextType.Replace(strSql, "$1 COLLATE NOCASE"))
                 subAddLogicalTriggers(connJet, matchStatement.Groups(1).Value)
                 Return 0
             End If
@@ -36,29 +36,23 @@ Namespace Global.System.Data.OleDb
                     subMakePrimaryKey(connJet, matchStatement.Groups(3).Value, matchStatement.Groups(4).Value.Trim("[]".ToCharArray))
                 Else
                     ' Jet index names belong to their table; SQLite's to the whole file.
-                    connJet.ExecuteSqlite("CREATE " & matchStatement.Groups(1).Value & "INDEX [" & matchStatement.Groups(3).Value & "_" & matchStatement.Groups(2).Value & "] ON [" & matchStatement.Groups(3).Value & "] (" & matchStatement.Groups(4).Value & ")")
+                    connJet.fcnExecuteSqlite("CREATE " & matchStatement.Groups(1).Value & "INDEX [" & matchStatement.Groups(3).Value & "_" & matchStatement.Groups(2).Value & "] ON [" & matchStatement.Groups(3).Value & "] (" & matchStatement.Groups(4).Value & ")")
                 End If
                 Return 0
             End If
             matchStatement = regexCreateView.Match(strSql)
             If matchStatement.Success Then
-                connJet.ExecuteSqlite("CREATE VIEW [" & matchStatement.Groups(1).Value & "] (" & String.Join(",", fcnViewColumnNames(connJet, matchStatement.Groups(3).Value).Select(Function(strName) "[" & strName & "]")) & ") AS " & matchStatement.Groups(2).Value)
+                connJet.fcnExecuteSqlite("CREATE VIEW [" & matchStatement.Groups(1).Value & "] (" & String.Join(",", fcnViewColumnNames(connJet, matchStatement.Groups(3).Value).Select(Function(strName) "[" & strName & "]")) & ") AS " & matchStatement.Groups(2).Value)
                 Return 0
             End If
             matchStatement = regexPassword.Match(strSql)
             If matchStatement.Success Then
-                If connJet.StoredPassword() <> matchStatement.Groups(2).Value Then Throw New InvalidOperationException("Not a valid password.")
-                connJet.ExecuteSqlite("DELETE FROM " & OleDbConnection.PASSWORDTABLE)
-                connJet.ExecuteSqlite("INSERT INTO " & OleDbConnection.PASSWORDTABLE & " VALUES (?)", matchStatement.Groups(1).Value)
+                If connJet.fcnStoredPassword() <> matchStatement.Groups(2).Value Then Throw New InvalidOperationException("Not a valid password.")
+                connJet.fcnExecuteSqlite("DELETE FROM " & OleDbConnection.PASSWORDTABLE)
+                connJet.fcnExecuteSqlite("INSERT INTO " & OleDbConnection.PASSWORDTABLE & " VALUES (?)", matchStatement.Groups(1).Value)
                 Return 0
             End If
-            Using cmdSqlite As SqliteCommand = fcnCommand(connJet, cmdJet, New List(Of String))
-                Try
-                    Return cmdSqlite.ExecuteNonQuery()
-                Catch ex As SqliteException
-                    Throw OleDbConnection.fcnJetError(ex)
-                End Try
-            End Using
+            Return connJet.fcnExecuteSqlite(fcnTranslate(connJet, strSql, New List(Of String)), cmdJet.Parameters.Select(Function(paramEach) paramEach.Value).ToArray)
         End Function
 
         ''' <summary>
@@ -81,8 +75,8 @@ Namespace Global.System.Data.OleDb
             Dim strLimit As String = ""
 
             For Each matchFrom As Match In regexFrom.Matches(strJetSql)
-                If connJet.QuerySqlite("SELECT name FROM sqlite_master WHERE type='view' AND name=?", matchFrom.Groups(1).Value).Rows.Count > 0 Then
-                    For Each datarowColumn As DataRow In connJet.QuerySqlite("PRAGMA table_info([" & matchFrom.Groups(1).Value & "])").Rows
+                If connJet.fcnQuerySqlite("SELECT name FROM sqlite_master WHERE type='view' AND name=?", matchFrom.Groups(1).Value).Rows.Count > 0 Then
+                    For Each datarowColumn As DataRow In connJet.fcnQuerySqlite("PRAGMA table_info([" & matchFrom.Groups(1).Value & "])").Rows
                         lstViewColumns.Add(datarowColumn("name").ToString)
                     Next
                 End If
@@ -123,7 +117,7 @@ Namespace Global.System.Data.OleDb
             For Each strItem As String In strSelectList.Split(","c)
                 Dim strQualified() As String = strItem.Trim.Replace("[", "").Replace("]", "").Split("."c)
                 If strQualified(1) = "*" Then
-                    For Each datarowColumn As DataRow In connJet.QuerySqlite("PRAGMA table_info([" & strQualified(0) & "])").Rows
+                    For Each datarowColumn As DataRow In connJet.fcnQuerySqlite("PRAGMA table_info([" & strQualified(0) & "])").Rows
                         lstFields.Add({strQualified(0), datarowColumn("name").ToString})
                     Next
                 Else
@@ -138,12 +132,12 @@ Namespace Global.System.Data.OleDb
         ''' </summary>
         Private Sub subAddLogicalTriggers(ByVal connJet As OleDbConnection, ByVal strTable As String)
             Dim lstSets As New List(Of String)
-            For Each datarowColumn As DataRow In connJet.QuerySqlite("PRAGMA table_info([" & strTable & "])").Rows
+            For Each datarowColumn As DataRow In connJet.fcnQuerySqlite("PRAGMA table_info([" & strTable & "])").Rows
                 If datarowColumn("type").ToString.ToUpper = "LOGICAL" Then lstSets.Add("[" & datarowColumn("name").ToString & "]=IFNULL([" & datarowColumn("name").ToString & "],0)")
             Next
             If lstSets.Count = 0 Then Return
             For Each strEvent As String In {"INSERT", "UPDATE"}
-                connJet.ExecuteSqlite("CREATE TRIGGER [" & strTable & "_Logical" & strEvent & "] AFTER " & strEvent & " ON [" & strTable & "] BEGIN UPDATE [" & strTable & "] SET " & String.Join(",", lstSets) & " WHERE rowid=NEW.rowid; END")
+                connJet.fcnExecuteSqlite("CREATE TRIGGER [" & strTable & "_Logical" & strEvent & "] AFTER " & strEvent & " ON [" & strTable & "] BEGIN UPDATE [" & strTable & "] SET " & String.Join(",", lstSets) & " WHERE rowid=NEW.rowid; END")
             Next
         End Sub
 
@@ -153,17 +147,17 @@ Namespace Global.System.Data.OleDb
         ''' </summary>
         Private Sub subMakePrimaryKey(ByVal connJet As OleDbConnection, ByVal strTable As String, ByVal strColumn As String)
             Dim lstColumns As New List(Of String)
-            For Each datarowColumn As DataRow In connJet.QuerySqlite("PRAGMA table_info([" & strTable & "])").Rows
+            For Each datarowColumn As DataRow In connJet.fcnQuerySqlite("PRAGMA table_info([" & strTable & "])").Rows
                 Dim strType As String = datarowColumn("type").ToString
                 If String.Equals(datarowColumn("name").ToString, strColumn, StringComparison.OrdinalIgnoreCase) Then
                     strType = If(strType.ToUpper = "COUNTER", "INTEGER PRIMARY KEY AUTOINCREMENT", strType & " PRIMARY KEY")
                 End If
                 lstColumns.Add("[" & datarowColumn("name").ToString & "] " & regexTextType.Replace(strType, "$1 COLLATE NOCASE"))
             Next
-            connJet.ExecuteSqlite("CREATE TABLE [" & strTable & "_Keyed] (" & String.Join(", ", lstColumns) & ")")
-            connJet.ExecuteSqlite("INSERT INTO [" & strTable & "_Keyed] SELECT * FROM [" & strTable & "]")
-            connJet.ExecuteSqlite("DROP TABLE [" & strTable & "]")
-            connJet.ExecuteSqlite("ALTER TABLE [" & strTable & "_Keyed] RENAME TO [" & strTable & "]")
+            connJet.fcnExecuteSqlite("CREATE TABLE [" & strTable & "_Keyed] (" & String.Join(", ", lstColumns) & ")")
+            connJet.fcnExecuteSqlite("INSERT INTO [" & strTable & "_Keyed] SELECT * FROM [" & strTable & "]")
+            connJet.fcnExecuteSqlite("DROP TABLE [" & strTable & "]")
+            connJet.fcnExecuteSqlite("ALTER TABLE [" & strTable & "_Keyed] RENAME TO [" & strTable & "]")
             subAddLogicalTriggers(connJet, strTable)
         End Sub
     End Module

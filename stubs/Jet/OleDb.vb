@@ -13,21 +13,19 @@ Namespace Global.System.Data.OleDb
         Friend Const PASSWORDTABLE As String = "JetDatabasePassword"
         Friend Const DUPLICATEMESSAGE As String = "The changes you requested to the table were not successful because they would create duplicate values in the index, primary key, or relationship. Change the data in the field or fields that contain duplicate data, remove the index, or redefine the index to permit duplicate entries and try again."
         Public Property ConnectionString As String
-        Friend SqliteConn As SqliteConnection
+        Friend connSqlite As SqliteConnection
 
-        Public Sub New()
-        End Sub
         Public Sub New(ByVal strConnectionString As String)
             ConnectionString = strConnectionString
         End Sub
 
         ''' <summary>Data Source, its "\" mapped to this system's separator.</summary>
-        Friend ReadOnly Property FilePath As String
+        Friend ReadOnly Property strFilePath As String
             Get
                 Return fcnSetting("Data Source").Replace("\"c, IO.Path.DirectorySeparatorChar)
             End Get
         End Property
-        Friend ReadOnly Property Password As String
+        Friend ReadOnly Property strPassword As String
             Get
                 Return fcnSetting("Jet OLEDB:Database Password")
             End Get
@@ -44,7 +42,7 @@ Namespace Global.System.Data.OleDb
 
         Public ReadOnly Property State As ConnectionState
             Get
-                Return If(SqliteConn Is Nothing, ConnectionState.Closed, SqliteConn.State)
+                Return If(connSqlite Is Nothing, ConnectionState.Closed, connSqlite.State)
             End Get
         End Property
 
@@ -52,31 +50,31 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(JetIsNumeric))
         End Sub
 
-        Friend Sub OpenFile()
-            SqliteConn = New SqliteConnection("Data Source=" & FilePath & ";Version=3")
-            SqliteConn.Open()
+        Friend Sub subOpenFile()
+            connSqlite = New SqliteConnection("Data Source=" & strFilePath & ";Version=3")
+            connSqlite.Open()
         End Sub
 
         ''' <summary>
         ''' Opens an existing file. A file with a password opens only with that password.
         ''' </summary>
         Public Sub Open()
-            If Not IO.File.Exists(FilePath) Then Throw New IO.FileNotFoundException("Could not find file '" & FilePath & "'.")
-            OpenFile()
-            Dim strStoredPassword As String = StoredPassword()
-            If strStoredPassword <> "" AndAlso strStoredPassword <> Password Then
+            If Not IO.File.Exists(strFilePath) Then Throw New IO.FileNotFoundException("Could not find file '" & strFilePath & "'.")
+            subOpenFile()
+            Dim strStoredPassword As String = fcnStoredPassword()
+            If strStoredPassword <> "" AndAlso strStoredPassword <> strPassword Then
                 Close()
                 Throw New InvalidOperationException("Not a valid password.")
             End If
         End Sub
 
-        Friend Function StoredPassword() As String
-            If QuerySqlite("SELECT name FROM sqlite_master WHERE name=?", PASSWORDTABLE).Rows.Count = 0 Then Return ""
-            Return QuerySqlite("SELECT Password FROM " & PASSWORDTABLE).Rows(0)(0).ToString
+        Friend Function fcnStoredPassword() As String
+            If fcnQuerySqlite("SELECT name FROM sqlite_master WHERE name=?", PASSWORDTABLE).Rows.Count = 0 Then Return ""
+            Return fcnQuerySqlite("SELECT Password FROM " & PASSWORDTABLE).Rows(0)(0).ToString
         End Function
 
         Public Sub Close()
-            If SqliteConn IsNot Nothing Then SqliteConn.Close()
+            If connSqlite IsNot Nothing Then connSqlite.Close()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -84,17 +82,13 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>Runs SQLite's own SQL with positional values.</summary>
-        Friend Function ExecuteSqlite(ByVal strSql As String, ByVal ParamArray objValues() As Object) As Integer
+        Friend Function fcnExecuteSqlite(ByVal strSql As String, ByVal ParamArray objValues() As Object) As Integer
             Using cmdSqlite As SqliteCommand = fcnNewSqliteCommand(strSql, objValues)
-                Try
-                    Return cmdSqlite.ExecuteNonQuery()
-                Catch ex As SqliteException
-                    Throw fcnJetError(ex)
-                End Try
+                Return fcnRunSqlite(AddressOf cmdSqlite.ExecuteNonQuery)
             End Using
         End Function
 
-        Friend Function QuerySqlite(ByVal strSql As String, ByVal ParamArray objValues() As Object) As DataTable
+        Friend Function fcnQuerySqlite(ByVal strSql As String, ByVal ParamArray objValues() As Object) As DataTable
             Dim datatblResult As New DataTable
             Using cmdSqlite As SqliteCommand = fcnNewSqliteCommand(strSql, objValues), adapterSqlite As New SqliteDataAdapter(cmdSqlite)
                 adapterSqlite.Fill(datatblResult)
@@ -103,16 +97,20 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Friend Function fcnNewSqliteCommand(ByVal strSql As String, ByVal objValues As IEnumerable(Of Object)) As SqliteCommand
-            Dim cmdSqlite As New SqliteCommand(strSql, SqliteConn)
+            Dim cmdSqlite As New SqliteCommand(strSql, connSqlite)
             For Each objValue As Object In objValues
                 cmdSqlite.Parameters.Add(New SqliteParameter With {.Value = If(objValue, DBNull.Value)})
             Next
             Return cmdSqlite
         End Function
 
-        Friend Shared Function fcnJetError(ByVal ex As SqliteException) As Exception
-            If ex.Message.Contains("UNIQUE") Then Return New InvalidOperationException(DUPLICATEMESSAGE, ex)
-            Return ex
+        ''' <summary>Runs a change in SQLite, a duplicate key reported in Jet's words.</summary>
+        Friend Shared Function fcnRunSqlite(ByVal fcnChange As Func(Of Integer)) As Integer
+            Try
+                Return fcnChange()
+            Catch ex As SqliteException When ex.Message.Contains("UNIQUE")
+                Throw New InvalidOperationException(DUPLICATEMESSAGE, ex)
+            End Try
         End Function
 
         ''' <summary>
@@ -120,7 +118,7 @@ Namespace Global.System.Data.OleDb
         ''' own name, and where two columns share it, each as Table.Field. A name the query gave
         ''' itself stays.
         ''' </summary>
-        Friend Function Fill(ByVal cmdJet As OleDbCommand, ByVal datatblFill As DataTable) As Integer
+        Friend Function fcnFill(ByVal cmdJet As OleDbCommand, ByVal datatblFill As DataTable) As Integer
             Dim lstAliases As New List(Of String)
             Dim iRows As Integer = 0
             Using cmdSqlite As SqliteCommand = JetSql.fcnCommand(Me, cmdJet, lstAliases), readerSqlite As SqliteDataReader = cmdSqlite.ExecuteReader()
@@ -155,7 +153,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbParameter
-        Public Property ParameterName As String
         Public Property Value As Object
     End Class
 
@@ -164,7 +161,7 @@ Namespace Global.System.Data.OleDb
         Inherits List(Of OleDbParameter)
 
         Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
-            Dim paramNew As New OleDbParameter With {.ParameterName = parameterName, .Value = value}
+            Dim paramNew As New OleDbParameter With {.Value = value}
             Add(paramNew)
             Return paramNew
         End Function
@@ -209,7 +206,7 @@ Namespace Global.System.Data.OleDb
             Dim bClosed As Boolean = SelectCommand.Connection.State <> ConnectionState.Open
             If bClosed Then SelectCommand.Connection.Open()
             Try
-                Return SelectCommand.Connection.Fill(SelectCommand, dataTable)
+                Return SelectCommand.Connection.fcnFill(SelectCommand, dataTable)
             Finally
                 If bClosed Then SelectCommand.Connection.Close()
             End Try
@@ -227,11 +224,7 @@ Namespace Global.System.Data.OleDb
             Using cmdSqlite As SqliteCommand = JetSql.fcnCommand(SelectCommand.Connection, SelectCommand, New List(Of String)),
                   adapterSqlite As New SqliteDataAdapter(cmdSqlite), builderSqlite As New SqliteCommandBuilder(adapterSqlite)
                 builderSqlite.ConflictOption = ConflictOption.OverwriteChanges
-                Try
-                    Return adapterSqlite.Update(dataTable)
-                Catch ex As SqliteException
-                    Throw OleDbConnection.fcnJetError(ex)
-                End Try
+                Return OleDbConnection.fcnRunSqlite(Function() adapterSqlite.Update(dataTable))
             End Using
         End Function
 
