@@ -196,7 +196,7 @@ Public Class frmAccounts
                 ' never change either balance. For example, beginning 100, a reconciled deposit of
                 ' 50, an unreconciled payment of 30 and an unreconciled transfer in of 20 give
                 ' current 140 and reconciled 150.
-                mydt = fcnBuildDataTable("Select * from AccountRegister where (AcctGUID=" & lngAccountGUID & " or PaymentAcctGUID=" & lngAccountGUID & ") and TransDate<= #" & FormatDateTime(Now(), DateFormat.ShortDate) & "#")
+                mydt = fcnBuildDataTable("Select * from AccountRegister where (AcctGUID=" & lngAccountGUID & " or PaymentAcctGUID=" & lngAccountGUID & ") and TransDate<= #" & Format(Now(), "MM\/dd\/yyyy") & "#")
                 For j As Integer = 0 To mydt.Rows.Count - 1
                     'Update Running total
                     Select Case mydt.Rows(j).Item("TransType")
@@ -210,9 +210,11 @@ Public Class frmAccounts
                                 End If
                             End If
                         Case "Deposit"
-                            dblRunningTotal = dblRunningTotal + FormatNumber(mydt.Rows(j).Item("CreditAmount").ToString, -1)
-                            If mydt.Rows(j).Item("Reconciled") = True Then
-                                dblRecTotal = dblRecTotal + FormatNumber(mydt.Rows(j).Item("CreditAmount").ToString, -1)
+                            If mydt.Rows(j).Item("Void") = False Then
+                                dblRunningTotal = dblRunningTotal + FormatNumber(mydt.Rows(j).Item("CreditAmount").ToString, -1)
+                                If mydt.Rows(j).Item("Reconciled") = True Then
+                                    dblRecTotal = dblRecTotal + FormatNumber(mydt.Rows(j).Item("CreditAmount").ToString, -1)
+                                End If
                             End If
                         Case "Transfer"
                             ' A transfer is stored once for both accounts. Here this account is
@@ -366,17 +368,16 @@ Public Class frmAccounts
         ' The flag is held False while the combo's data source is replaced, and set back to True
         ' at the end.
         bActionEnabled = False
-        ' The previous selection is restored by position, not by GUID.
-        If mdiMain.cmbCurrentAccount.Text <> Nothing Then currentIndex = mdiMain.cmbCurrentAccount.SelectedIndex
         'Account Combo
         dtCurrentAccts = fcnBuildDataTable("Select GUID,AcctName from Accounts Order by AcctName")
+        ' The previous selection is restored by its GUID, at that account's position in the new list.
+        If mdiMain.cmbCurrentAccount.Text <> Nothing Then currentIndex = dtCurrentAccts.Rows.IndexOf(dtCurrentAccts.Select("GUID=" & mdiMain.cmbCurrentAccount.SelectedValue).FirstOrDefault)
         mdiMain.cmbCurrentAccount.DataSource = dtCurrentAccts
         mdiMain.cmbCurrentAccount.DisplayMember = "AcctName"
         mdiMain.cmbCurrentAccount.ValueMember = "GUID"
         Application.DoEvents()
 
-        ' If the old position is now past the end of the list, the selection and the current GUID
-        ' label are cleared.
+        ' If that account is no longer listed, the selection and the current GUID label are cleared.
         If currentIndex <> -1 And currentIndex <= mdiMain.cmbCurrentAccount.Items.Count - 1 Then
             mdiMain.cmbCurrentAccount.SelectedIndex = currentIndex
         Else

@@ -66,14 +66,14 @@ Public Class frmBudget
             'Select all the payment transactions for the month
             daBudget = fcnBuildDataTable("Select * from BudgetDetail where (TransDate >= #" & cmbBudgetMonth.Text & _
                                            "/1/" & cmbBudgetYear.Text & "# and TransDate < #" & _
-                                           DateAdd(DateInterval.Month, 1, CType(cmbBudgetMonth.Text & "/1/" & cmbBudgetYear.Text, Date)) & _
+                                           Format(DateAdd(DateInterval.Month, 1, DateSerial(cmbBudgetYear.Text, cmbBudgetMonth.Text, 1)), "MM\/dd\/yyyy") & _
                                            "#) and TransType='Payment' Order by AccountRegister.Category, SplitEntry.Category")
 
             ' Only categories with a goal get a grid row, a chart point and a share of the totals.
             For Each rowCategory In tblCategories.Rows
 
                 'Enter the goal amount
-                If rowCategory("Goal") <> Nothing Then
+                If Not IsDBNull(rowCategory("Goal")) AndAlso rowCategory("Goal") <> Nothing Then
                     ' Goal is stored as currency text; the actual and difference cells on this
                     ' same last row are filled after the matching payments are summed.
                     grdBudget.Rows.Add(rowCategory("CategoryDescription"), _
@@ -218,7 +218,7 @@ Public Class frmBudget
                                              "' or SplitEntry.Category='" & strCategory & _
                                              "') and TransType='Payment' and (TransDate >= #" & cmbBudgetMonth.Text & _
                                              "/1/" & cmbBudgetYear.Text & "# and TransDate < #" & _
-                                             DateAdd(DateInterval.Month, 1, CType(cmbBudgetMonth.Text & "/1/" & cmbBudgetYear.Text, Date)) & _
+                                             Format(DateAdd(DateInterval.Month, 1, DateSerial(cmbBudgetYear.Text, cmbBudgetMonth.Text, 1)), "MM\/dd\/yyyy") & _
                                              "#) Order by TransDate,AccountRegister.Description")
 
                 ' The detail window opens only when at least one payment matches; with no matches

@@ -130,7 +130,7 @@ Partial Public Class frmCheckRegister
 
             datatblPriorTransactions = fcnBuildDataTable("Select * from AccountRegister Where " & _
                                         "(AcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ")" & _
-                                        " And TransDate < #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#")
+                                        " And TransDate < #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#")
 
             If datatblPriorTransactions.Rows.Count > 0 Then
                 For intLoop1 = 0 To datatblPriorTransactions.Rows.Count - 1
@@ -143,7 +143,9 @@ Partial Public Class frmCheckRegister
                                 currBalance = currBalance - FormatNumber(datatblPriorTransactions.Rows(intLoop1).Item("DebitAmount").ToString, -1)
                             End If
                         Case "Deposit"
-                            currBalance = currBalance + FormatNumber(datatblPriorTransactions.Rows(intLoop1).Item("CreditAmount").ToString, -1)
+                            If datatblPriorTransactions.Rows(intLoop1).Item("Void") = False Then
+                                currBalance = currBalance + FormatNumber(datatblPriorTransactions.Rows(intLoop1).Item("CreditAmount").ToString, -1)
+                            End If
                         Case "Transfer"
                             ' The current account is AcctGUID when money arrives, so the transfer
                             ' is added. Otherwise it is PaymentAcctGUID, and the same CreditAmount
@@ -169,7 +171,7 @@ Partial Public Class frmCheckRegister
                 If grdCheckRegister.Rows(intLoop2).Cells("colVoid").Value = False Then
                     currBalance = currBalance - FormatNumber(grdCheckRegister.Rows(intLoop2).Cells("DebitAmount").Value, -1)
                 End If
-            Else
+            ElseIf grdCheckRegister.Rows(intLoop2).Cells("colVoid").Value = False Then
                 currBalance = currBalance + FormatNumber(grdCheckRegister.Rows(intLoop2).Cells("CreditAmount").Value, -1)
             End If
 
@@ -231,7 +233,7 @@ Partial Public Class frmCheckRegister
 
         datatblRecurringPending = fcnBuildDataTable("Select * from RecurringTransactions where (AcctGUID=" & _
                                                     mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & _
-                                                    ") and Automatic=True and TransDate<=#" & FormatDateTime(DateAdd(DateInterval.Month, 1, Now), DateFormat.ShortDate) & "#")
+                                                    ") and Automatic=True and TransDate<=#" & Format(DateAdd(DateInterval.Month, 1, Now), "MM\/dd\/yyyy") & "#")
 
         If datatblRecurringPending.Rows.Count > 0 Then
 

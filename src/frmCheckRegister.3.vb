@@ -43,9 +43,6 @@ Partial Public Class frmCheckRegister
         NewPaymentRow.Item("TaxItem") = chkPaymentTaxItem.Checked.ToString
         If cmbPaymentType.Text = "Check" Then
             NewPaymentRow.Item("ZalledorTransaction") = txtCheckNumber.Text
-            ' This also runs when editing. It has no effect unless the check number equals the
-            ' stored next check number.
-            subIncrementCheckNumber(CLng(txtCheckNumber.Text))
         Else
             NewPaymentRow.Item("ZalledorTransaction") = cmbPaymentType.Text
         End If
@@ -58,6 +55,9 @@ Partial Public Class frmCheckRegister
 
         Try
             daPaymentUpdate.Update(datatblPaymentUpdate)
+            ' The check number advances only once the payment is saved. This also runs when
+            ' editing. It has no effect unless the check number equals the stored next check number.
+            If cmbPaymentType.Text = "Check" Then subIncrementCheckNumber(CLng(txtCheckNumber.Text))
             daPaymentUpdate.Fill(datatblPaymentUpdate)
             ' The adapter query orders by GUID, so after the refill the last row holds the highest
             ' GUID. That is taken as the key of the record just saved. In edit mode the query
@@ -69,7 +69,9 @@ Partial Public Class frmCheckRegister
                 subUpdateSplitEntryTable(lngPaymentGUID, False)
             End If
         Catch ex As Exception
+            ' A failed save leaves the grid, the balances and the entry fields as they were.
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         datatblPaymentUpdate.Dispose()
         datatblPaymentUpdate = Nothing
@@ -127,7 +129,7 @@ Partial Public Class frmCheckRegister
                     End If
                     grdCheckRegister.Rows(iIndex).Cells("TransDate").Value = datepickPayment.Value
                     grdCheckRegister.Rows(iIndex).Cells("colCategory").Value = cmbPaymentCategory.Text
-                    grdCheckRegister.Rows(iIndex).Cells("Description").Value = cmbPaymentDescription.Text
+                    grdCheckRegister.Rows(iIndex).Cells("Description").Value = If(cmbPaymentRecurring.Text.Length > 0, cmbPaymentRecurring.Text, cmbPaymentDescription.Text)
                     grdCheckRegister.Rows(iIndex).Cells("DebitAmount").Value = FormatCurrency(txtPaymentAmount.Text, 2)
                     grdCheckRegister.Rows(iIndex).Cells("Reconciled").Value = chkPaymentReconciled.Checked
                     grdCheckRegister.Rows(iIndex).Cells("colVoid").Value = chkPaymentVoid.Checked.ToString

@@ -257,7 +257,9 @@ Partial Public Class frmCheckRegister
                 subUpdateSplitEntryTable(lngAddedRecordGUID, False)
             End If
         Catch ex As Exception
+            ' A failed save leaves the grid, the balances and the recurring date as they were.
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         'Actions for updated record
@@ -304,7 +306,7 @@ Partial Public Class frmCheckRegister
                     End If
                     grdCheckRegister.Rows(intLoop).Cells("TransDate").Value = datepickDeposit.Value
                     grdCheckRegister.Rows(intLoop).Cells("colCategory").Value = cmbDepositCategory.Text
-                    grdCheckRegister.Rows(intLoop).Cells("Description").Value = cmbDepositDescription.Text
+                    grdCheckRegister.Rows(intLoop).Cells("Description").Value = If(cmbDepositRecurring.Text.Length > 0, cmbDepositRecurring.Text, cmbDepositDescription.Text)
                     grdCheckRegister.Rows(intLoop).Cells("CreditAmount").Value = FormatCurrency(txtDepositAmount.Text, 2)
                     grdCheckRegister.Rows(intLoop).Cells("Reconciled").Value = chkDepositReconciled.Checked
                     subSetRowBackColor(grdCheckRegister.Rows(intLoop))

@@ -304,22 +304,22 @@ Partial Public Class frmCheckRegister
                     ' one open before the account GUID. Rows where the account is the deposit side
                     ' or the payment side are both included, and >= keeps entries dated on the
                     ' start day.
-                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
                 Case "2 Months"
                     datetimeRegisterView.Value = DateAdd(DateInterval.Month, -2, Now)
                     If bLoadingAccount = True Then Exit Sub
-                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
                 Case "3 Months"
                     datetimeRegisterView.Value = DateAdd(DateInterval.Month, -3, Now)
                     If bLoadingAccount = True Then Exit Sub
-                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
                 Case "6 Months"
                     datetimeRegisterView.Value = DateAdd(DateInterval.Month, -6, Now)
                     If bLoadingAccount = True Then Exit Sub
-                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
                 Case "Full Account"
                     If bLoadingAccount = True Then Exit Sub
@@ -329,7 +329,7 @@ Partial Public Class frmCheckRegister
                 Case "Custom"
                     ' Custom uses the picker's current value unchanged and, unlike the other
                     ' views, still queries while an account is loading.
-                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                    subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
             End Select
     End Sub
@@ -635,6 +635,7 @@ Partial Public Class frmCheckRegister
         Else
             e.HasMorePages = False
         End If
+        printedFont.Dispose()
     End Sub
 
     Private Sub lnklblPaymentSplitEntry_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblPaymentSplitEntry.LinkClicked

@@ -175,8 +175,8 @@ Partial Public Class frmCheckRegister
             ' Both ends of the range are inclusive. ShortDate drops the time part, and # delimits
             ' the date literal in the query.
             strSearchString = strSearchString & " and (" & _
-                              "TransDate >=#" & FormatDateTime(datepickSearchStartDate.Value, DateFormat.ShortDate) & "#" & _
-                              " and TransDate <=#" & FormatDateTime(datepickSearchEndDate.Value, DateFormat.ShortDate) & "#" & ")"
+                              "TransDate >=#" & Format(datepickSearchStartDate.Value, "MM\/dd\/yyyy") & "#" & _
+                              " and TransDate <=#" & Format(datepickSearchEndDate.Value, "MM\/dd\/yyyy") & "#" & ")"
 
         End If
 

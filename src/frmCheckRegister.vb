@@ -63,7 +63,7 @@ Partial Public Class frmCheckRegister
             grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("GUID").Value = dtAccountData.Rows(i).Item("GUID").ToString
             ' Compares against the current time, so an entry dated today at midnight is not
             ' pending; only later-dated entries show "Pending" instead of their transaction text.
-            If dtAccountData.Rows(i).Item("TransDate") > Now Then
+            If Not IsDBNull(dtAccountData.Rows(i).Item("TransDate")) AndAlso dtAccountData.Rows(i).Item("TransDate") > Now Then
                 grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = "Pending"
             Else
                 grdCheckRegister.Rows(grdCheckRegister.Rows.Count - 1).Cells("ZalledorTransaction").Value = dtAccountData.Rows(i).Item("ZalledorTransaction").ToString

@@ -86,7 +86,7 @@ Public Class frmImport
                     End If
                     ' Only one amount column is filled for each row. The other keeps the new row's
                     ' default.
-                    If TransTable2.Rows(intCount).Item("TransType") = "Credit" Then
+                    If TransTable2.Rows(intCount).Item("TransType").ToString = "Credit" Then
                         TransTable.Rows(TransTable.Rows.Count - 1).Item("CreditAmount") = TransTable2.Rows(intCount).Item("Amount")
                     Else
                         TransTable.Rows(TransTable.Rows.Count - 1).Item("DebitAmount") = TransTable2.Rows(intCount).Item("Amount")
@@ -130,9 +130,9 @@ Public Class frmImport
                 If frmCheckRegister.chkClearSearch.Checked = False Then
                     Select Case frmCheckRegister.cmbRegisterView.Text
                         Case Is = "1 Month", "2 Months", "3 Months", "6 Months", "Custom"
-                            ' The start date is written as a short date between # marks so the
-                            ' date filter can compare it with TransDate.
-                            frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & FormatDateTime(frmCheckRegister.datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                            ' The start date is written month first between # marks, as Jet reads
+                            ' a date literal, so the date filter can compare it with TransDate.
+                            frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ") and TransDate >= #" & Format(frmCheckRegister.datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
                         Case Is = "Full Account"
                             frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ")", False)
                     End Select

@@ -151,7 +151,8 @@ Public Class frmManageAccount
             btnUpdateAccount.Enabled = False
             Exit Sub
         End If
-        btnUpdateAccount.Enabled = True
+        ' A numeric check number leaves the button to the required fields.
+        Call subCheckEnableCreateAccountButton()
 
     End Sub
 
@@ -189,8 +190,9 @@ Public Class frmManageAccount
     End Sub
 
     Private Sub txtBeginningBalance_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBeginningBalance.LostFocus
+        ' Text that is no number, such as a lone period, counts as no amount.
         If txtBeginningBalance.TextLength > 0 Then
-            txtBeginningBalance.Text = FormatCurrency(txtBeginningBalance.Text, 2)
+            txtBeginningBalance.Text = FormatCurrency(If(IsNumeric(txtBeginningBalance.Text), txtBeginningBalance.Text, 0), 2)
         End If
 
     End Sub

@@ -65,12 +65,12 @@ Public Class frmOFXImport
     End Sub
 
     ''' <summary>
-    ''' Choosing a row here selects the row at the same index in the SyreTec grid. MultiSelect
-    ''' is off, so SelectedRows(0) is the only selected row.
+    ''' Choosing a row here selects the row at the same index in the SyreTec grid. RowEnter comes
+    ''' before the grid's own selection moves, so the entered row is e.RowIndex.
     ''' </summary>
     Private Sub grdFromTransactionFile_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdFromTransactionFile.RowEnter
         If grdFromSyreTec.Rows.Count > 0 Then
-            grdFromSyreTec.Rows(grdFromTransactionFile.SelectedRows(0).Index).Selected = True
+            grdFromSyreTec.Rows(e.RowIndex).Selected = True
         End If
     End Sub
     ''' <summary>
@@ -100,7 +100,8 @@ Public Class frmOFXImport
             tblAccountRegisterUpdates = New DataTable
             daAccountRegisterUpdates = New OleDb.OleDbDataAdapter
             subShowBusy()
-            If drFromFile.Cells("colFileAction").Value <> "Ignore" Then
+            ' A row with no action is passed over, as an ignored one is.
+            If drFromFile.Cells("colFileAction").Value <> "Ignore" And drFromFile.Cells("colFileAction").Value <> "" Then
                 'Determine if adding or updating
                 Select Case drFromFile.Cells("colFileAction").Value
                     Case "Add"
@@ -201,7 +202,7 @@ Public Class frmOFXImport
         ' This is the reverse pairing. The handler runs only when the SyreTec grid has more
         ' than one row.
         If (grdFromTransactionFile.Rows.Count > 0) And (grdFromSyreTec.Rows.Count > 1) Then
-            grdFromTransactionFile.Rows(grdFromSyreTec.SelectedRows(0).Index).Selected = True
+            grdFromTransactionFile.Rows(e.RowIndex).Selected = True
         End If
     End Sub
     Private Sub grdFromSyreTec_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles grdFromSyreTec.Scroll

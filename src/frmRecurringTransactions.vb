@@ -390,7 +390,7 @@ Public Class frmRecurringTransactions
             Else
                 ' The ")" closes the group left open in strSQLAccountRegister. The # marks delimit
                 ' an Access date literal for the date filter.
-                Call frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.cmbCurrentAccount.SelectedValue & " or PaymentAcctGUID=" & mdiMain.cmbCurrentAccount.SelectedValue & ") and TransDate >= #" & FormatDateTime(frmCheckRegister.datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                Call frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & mdiMain.cmbCurrentAccount.SelectedValue & " or PaymentAcctGUID=" & mdiMain.cmbCurrentAccount.SelectedValue & ") and TransDate >= #" & Format(frmCheckRegister.datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
             End If
 
         End If

@@ -12,6 +12,8 @@ Public Class frmSelectAccount
 
     Private Sub btnSelectAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAccount.Click
         'Pass Selected Account (lngOFXAcctGUID) back to frmOFXImport
+        ' With no account chosen there is nothing to pass back, and the dialog stays open.
+        If grdSelectAccount.SelectedRows.Count = 0 Then Exit Sub
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ' MultiSelect is off, so item 0 is the only chosen row; the hidden GUID cell holds text,

@@ -49,8 +49,8 @@ Public Class frmSetZalledorDataLocation
         subSaveZalledorDataLocation()
 
         ' An empty old location also matches vbNullString, so a first setting skips the move
-        ' prompt.
-        If strOldZalledorDataLocation <> vbNullString Then
+        ' prompt, as does keeping the same folder.
+        If strOldZalledorDataLocation <> vbNullString And strOldZalledorDataLocation <> strZalledorDataLocation Then
             If MsgBox("Do you want to move the existing files to the new location?", MsgBoxStyle.YesNo, "Move existing files") = MsgBoxResult.Yes Then
                 'close connection
                 connZalledor.Close()

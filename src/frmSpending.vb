@@ -53,14 +53,14 @@ Public Class frmSpending
         grdSpendingDeposits.Rows.Clear()
         If rdoBudgetCategory.Checked = True Then
             ' The pickers' Values, including their time of day, are embedded as # date literals.
-            tmpRelatedDataTable = fcnBuildDataTable("SELECT * FROM BudgetDetail where (AccountRegister.TransDate >= #" & datepickBudgetStartDate.Value & "# and AccountRegister.TransDate <= #" & datepickBudgetEndDate.Value & "#) and (TransType='Deposit' or TransType='Payment')")
+            tmpRelatedDataTable = fcnBuildDataTable("SELECT * FROM BudgetDetail where (AccountRegister.TransDate >= #" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "# and AccountRegister.TransDate <= #" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "#) and (TransType='Deposit' or TransType='Payment')")
             grdSpendingPayments.Columns("colPaymentDescription").HeaderText = "Category"
             grdSpendingDeposits.Columns("colDepositDescription").HeaderText = "Category"
 
             ' A split transaction carries "Split Transaction" as its register category. Its real
             ' category is in SplitEntry.Category, so both columns are fetched and the loop below
             ' builds one list of unique names.
-            tmpCategoryDT = fcnBuildDataTable("Select Distinct AccountRegister.Category,SplitEntry.Category  FROM BudgetDetail where (AccountRegister.TransDate >= #" & datepickBudgetStartDate.Value & "# and AccountRegister.TransDate <= #" & datepickBudgetEndDate.Value & "#)")
+            tmpCategoryDT = fcnBuildDataTable("Select Distinct AccountRegister.Category,SplitEntry.Category  FROM BudgetDetail where (AccountRegister.TransDate >= #" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "# and AccountRegister.TransDate <= #" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "#)")
             Dim tmpCategoryDT2 As New DataTable
             tmpCategoryDT2.Columns.Add("Category")
             For Each tmpDataRow In tmpCategoryDT.Rows
@@ -99,7 +99,7 @@ Public Class frmSpending
                 lngRowCreditCount = 0
                 ' Matches a row when either its register category or its split category equals the
                 ' group name.
-                For Each tmpDataRow2 In tmpRelatedDataTable.Select(" (AccountRegister.Category = '" & tmpDataRow("Category") & "' or " & "SplitEntry.Category='" & tmpDataRow("Category") & "')")
+                For Each tmpDataRow2 In tmpRelatedDataTable.Select(" (AccountRegister.Category = '" & Replace(tmpDataRow("Category"), "'", "''") & "' or " & "SplitEntry.Category='" & Replace(tmpDataRow("Category"), "'", "''") & "')")
                     Select Case tmpDataRow2.Item("TransType")
                         Case "Payment"
                             Select Case tmpDataRow2.Item("AccountRegister.Category")
@@ -148,15 +148,15 @@ Public Class frmSpending
                 End If
             Next
         ElseIf rdoBudgetDescription.Checked = True Then
-            tmpRelatedDataTable = fcnBuildDataTable("SELECT * FROM BudgetDetail where (AccountRegister.TransDate >= #" & datepickBudgetStartDate.Value & "# and AccountRegister.TransDate <= #" & datepickBudgetEndDate.Value & "#) and (TransType='Deposit' or TransType='Payment')")
+            tmpRelatedDataTable = fcnBuildDataTable("SELECT * FROM BudgetDetail where (AccountRegister.TransDate >= #" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "# and AccountRegister.TransDate <= #" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "#) and (TransType='Deposit' or TransType='Payment')")
             grdSpendingPayments.Columns("colPaymentDescription").HeaderText = "Description"
             grdSpendingDeposits.Columns("colDepositDescription").HeaderText = "Description"
 
             ' Non-split rows are grouped by their register description and split rows by their
             ' split-entry description. The split list is merged in below, skipping names already
             ' present.
-            tmpCategoryDT = fcnBuildDataTable("Select Distinct AccountRegister.Description FROM BudgetDetail where AccountRegister.Category<>'Split Transaction' and (AccountRegister.TransDate >= #" & datepickBudgetStartDate.Value & "# and AccountRegister.TransDate <= #" & datepickBudgetEndDate.Value & "#)")
-            tmpSplitCategoryDT = fcnBuildDataTable("Select Distinct SplitEntry.Description FROM BudgetDetail where AccountRegister.Category='Split Transaction' and (AccountRegister.TransDate >= #" & datepickBudgetStartDate.Value & "# and AccountRegister.TransDate <= #" & datepickBudgetEndDate.Value & "#)")
+            tmpCategoryDT = fcnBuildDataTable("Select Distinct AccountRegister.Description FROM BudgetDetail where AccountRegister.Category<>'Split Transaction' and (AccountRegister.TransDate >= #" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "# and AccountRegister.TransDate <= #" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "#)")
+            tmpSplitCategoryDT = fcnBuildDataTable("Select Distinct SplitEntry.Description FROM BudgetDetail where AccountRegister.Category='Split Transaction' and (AccountRegister.TransDate >= #" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "# and AccountRegister.TransDate <= #" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy HH:mm:ss") & "#)")
             Dim blnDupe As Boolean
             For Each tmpDataRow In tmpSplitCategoryDT.Rows
                 blnDupe = False
@@ -179,12 +179,12 @@ Public Class frmSpending
                 lngRowDebitCount = 0
                 lngRowCreditCount = 0
                 ' Single quotes are doubled so the description can sit inside a quoted Select
-                ' filter literal. They are restored after the loop.
-                tmpDataRow.Item("Description") = Replace(tmpDataRow.Item("Description"), "'", "''")
+                ' filter literal; the row keeps its own text for the checks below.
+                Dim strDescriptionFilter As String = Replace(tmpDataRow.Item("Description"), "'", "''")
                 ' The filter matches either description. The checks below then count a row only on
                 ' the side that applies: the split description for a split, otherwise the register
                 ' description.
-                For Each tmpDataRow2 In tmpRelatedDataTable.Select(" (AccountRegister.Description = '" & tmpDataRow.Item("Description").ToString & "' or SplitEntry.Description = '" & tmpDataRow.Item("Description").ToString & "')")
+                For Each tmpDataRow2 In tmpRelatedDataTable.Select(" (AccountRegister.Description = '" & strDescriptionFilter & "' or SplitEntry.Description = '" & strDescriptionFilter & "')")
                     Select Case tmpDataRow2.Item("TransType")
                         Case "Payment"
                             Select Case tmpDataRow2.Item("AccountRegister.Category").ToString
@@ -215,9 +215,6 @@ Public Class frmSpending
                             End Select
                     End Select
                 Next
-                ' The stored text is restored before display. The click handlers double the quotes
-                ' again on their own.
-                tmpDataRow.Item("Description") = Replace(tmpDataRow.Item("Description"), "''", "'")
                 If dblRowCreditAmount > 0 Then
                     grdSpendingDeposits.Rows.Add(tmpDataRow("Description"), FormatCurrency(dblRowCreditAmount / lngRowCreditCount, 2), FormatCurrency(dblRowCreditAmount, 2), lngRowCreditCount)
                     dblTotalCreditAmount = dblTotalCreditAmount + dblRowCreditAmount
@@ -299,16 +296,16 @@ Public Class frmSpending
                 Case "Category"
                     ' The date range is cut to short dates here, so the time of day in the pickers
                     ' is not used.
-                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and (AccountRegister.Category='" & tmpDescription & "' or SplitEntry.Category='" & tmpDescription & "') and (TransDate >=#" & FormatDateTime(datepickBudgetStartDate.Value, DateFormat.ShortDate) & "# and TransDate <=#" & FormatDateTime(datepickBudgetEndDate.Value, DateFormat.ShortDate) & "#) Order by TransDate,AccountRegister.Description"
+                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and (AccountRegister.Category='" & tmpDescription & "' or SplitEntry.Category='" & tmpDescription & "') and (TransDate >=#" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy") & "# and TransDate <=#" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy") & "#) Order by TransDate,AccountRegister.Description"
                     tmpTransactions = fcnBuildDataTable(strQueryString)
                 Case "Description"
                     ' This mirrors the grid's grouping. Split rows are matched on their split
                     ' description, other rows on their register description, and the two results
                     ' are merged.
-                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and SplitEntry.Description='" & tmpDescription & "' and AccountRegister.Category='Split Transaction' and (TransDate >=#" & FormatDateTime(datepickBudgetStartDate.Value, DateFormat.ShortDate) & "# and TransDate <=#" & FormatDateTime(datepickBudgetEndDate.Value, DateFormat.ShortDate) & "#) Order by TransDate,AccountRegister.Description"
+                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and SplitEntry.Description='" & tmpDescription & "' and AccountRegister.Category='Split Transaction' and (TransDate >=#" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy") & "# and TransDate <=#" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy") & "#) Order by TransDate,AccountRegister.Description"
                     tmpCategoryDetail = fcnBuildDataTable(strQueryString)
 
-                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and AccountRegister.Description='" & tmpDescription & "' and AccountRegister.Category<>'Split Transaction' and (TransDate >=#" & FormatDateTime(datepickBudgetStartDate.Value, DateFormat.ShortDate) & "# and TransDate <=#" & FormatDateTime(datepickBudgetEndDate.Value, DateFormat.ShortDate) & "#) Order by TransDate,AccountRegister.Description"
+                    strQueryString = "Select * from BudgetDetail where TransType='Payment' and AccountRegister.Description='" & tmpDescription & "' and AccountRegister.Category<>'Split Transaction' and (TransDate >=#" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy") & "# and TransDate <=#" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy") & "#) Order by TransDate,AccountRegister.Description"
                     tmpTransactions = fcnBuildDataTable(strQueryString)
                     tmpTransactions.Merge(tmpCategoryDetail)
             End Select
@@ -333,10 +330,10 @@ Public Class frmSpending
 
             Select Case strType
                 Case "Category"
-                    strQueryString = "Select * from BudgetDetail where TransType='Deposit' and (AccountRegister.Category='" & tmpDescription & "' or SplitEntry.Category='" & tmpDescription & "') and (TransDate >=#" & FormatDateTime(datepickBudgetStartDate.Value, DateFormat.ShortDate) & "# and TransDate <=#" & FormatDateTime(datepickBudgetEndDate.Value, DateFormat.ShortDate) & "#) Order by TransDate,AccountRegister.Description"
+                    strQueryString = "Select * from BudgetDetail where TransType='Deposit' and (AccountRegister.Category='" & tmpDescription & "' or SplitEntry.Category='" & tmpDescription & "') and (TransDate >=#" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy") & "# and TransDate <=#" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy") & "#) Order by TransDate,AccountRegister.Description"
                     tmpTransactions = fcnBuildDataTable(strQueryString)
                 Case "Description"
-                    strQueryString = "Select * from BudgetDetail where TransType='Deposit' and AccountRegister.Description='" & tmpDescription & "' and (TransDate >=#" & FormatDateTime(datepickBudgetStartDate.Value, DateFormat.ShortDate) & "# and TransDate <=#" & FormatDateTime(datepickBudgetEndDate.Value, DateFormat.ShortDate) & "#) Order by TransDate,AccountRegister.Description"
+                    strQueryString = "Select * from BudgetDetail where TransType='Deposit' and ((AccountRegister.Description='" & tmpDescription & "' and AccountRegister.Category<>'Split Transaction') or (SplitEntry.Description='" & tmpDescription & "' and AccountRegister.Category='Split Transaction')) and (TransDate >=#" & Format(datepickBudgetStartDate.Value, "MM\/dd\/yyyy") & "# and TransDate <=#" & Format(datepickBudgetEndDate.Value, "MM\/dd\/yyyy") & "#) Order by TransDate,AccountRegister.Description"
                     tmpTransactions = fcnBuildDataTable(strQueryString)
             End Select
             If tmpTransactions.Rows.Count > 0 Then

@@ -123,6 +123,7 @@ Public Class frmSplitEntry
             lblRemaining.Text = FormatCurrency(lblTransTotal.Text - lblSplitTotal.Text, 2)
         Else
             lblTransTotal.Text = "$0.00"
+            lblRemaining.Text = FormatCurrency(lblTransTotal.Text - lblSplitTotal.Text, 2)
         End If
     End Sub
 

@@ -268,6 +268,7 @@ Public Class frmTaxes
         Else
             e.HasMorePages = False
         End If
+        fntPrint.Dispose()
 
     End Sub
 End Class

@@ -323,7 +323,7 @@ Public Class mdiMain
             "RecurringTransactions.TransDate, RecurringTransactions.Amount " & _
             "FROM(Accounts INNER JOIN RecurringTransactions ON " & _
             "Accounts.[GUID] = RecurringTransactions.AcctGUID) where Automatic=False and TransType='Payment' and TransDate< #" & _
-            FormatDateTime(DateAdd(DateInterval.WeekOfYear, 2, Now), DateFormat.ShortDate) & _
+            Format(DateAdd(DateInterval.WeekOfYear, 2, Now), "MM\/dd\/yyyy") & _
             "# Order by TransDate")
 
         ' Selects non-automatic recurring payments dated before two weeks from now, with no lower
@@ -391,7 +391,7 @@ Public Class mdiMain
                     frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & _
                         cmbCurrentAccount.SelectedValue & " or PaymentAcctGUID=" & _
                         cmbCurrentAccount.SelectedValue & ") and TransDate >= #" & _
-                        FormatDateTime(frmCheckRegister.datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                        Format(frmCheckRegister.datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
                 End If
                 'Update list of recurring transactions associated with the account
@@ -438,7 +438,7 @@ Public Class mdiMain
 
     Private Sub mnuitemContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuitemContents.Click
         Try
-            System.Diagnostics.Process.Start(New ProcessStartInfo(Path.GetDirectoryName(Assembly.GetExecutingAssembly.GetName.CodeBase) _
+            System.Diagnostics.Process.Start(New ProcessStartInfo(Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) _
                 & "\syretec.chm"))
         Catch ex As Exception
             MsgBox("Error accessing help file.  Error: " & ex.Message, MsgBoxStyle.Critical, "Error accessing Help file")
@@ -552,7 +552,7 @@ Public Class mdiMain
             frmCheckRegister.subGetCheckRegisterData(strSQLAccountRegister & _
                 cmbCurrentAccount.SelectedValue & " or PaymentAcctGUID=" & _
                 cmbCurrentAccount.SelectedValue & ") and TransDate >= #" & _
-                FormatDateTime(frmCheckRegister.datetimeRegisterView.Value, DateFormat.ShortDate) & "#", False)
+                Format(frmCheckRegister.datetimeRegisterView.Value, "MM\/dd\/yyyy") & "#", False)
 
         End If
 
@@ -814,11 +814,11 @@ Public Class mdiMain
         monthSixMonthsAgo = datesixMonthsAgo.Month
         yearSixMonthsAgo = datesixMonthsAgo.Year
 
-        dateSixMonthsAgoFirstDay = FormatDateTime(CDate(monthSixMonthsAgo & "/" & "1" & "/" & yearSixMonthsAgo),
+        dateSixMonthsAgoFirstDay = FormatDateTime(DateSerial(yearSixMonthsAgo, monthSixMonthsAgo, 1),
                         DateFormat.ShortDate)
         datetoday = FormatDateTime(Now, DateFormat.ShortDate)
         strSql = "Select * from AccountRegister where " & "(AcctGUID=" & lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & lblCurrentAcctGUID.Text & ")" & _
-        " And TransDate>=#" & dateSixMonthsAgoFirstDay & "# And TransDate <=#" & datetoday & "# Order by TransDate"
+        " And TransDate>=#" & Format(dateSixMonthsAgoFirstDay, "MM\/dd\/yyyy") & "# And TransDate <=#" & Format(datetoday, "MM\/dd\/yyyy") & "# Order by TransDate"
         ' If the window holds no rows, the chart is left cleared with no points.
         datatblMonths = fcnBuildDataTable(strSql)
 
@@ -849,7 +849,7 @@ Public Class mdiMain
 
                 'examine the data in the data table per month and 
                 'populate the total transactions
-                For Each datarow As DataRow In datatblMonths.Select("TransDate>=#" & dateStartMonthView & "# and TransDate<=#" & dateEndMonthView & "#")
+                For Each datarow As DataRow In datatblMonths.Select("TransDate>=#" & Format(dateStartMonthView, "MM\/dd\/yyyy") & "# and TransDate<=#" & Format(dateEndMonthView, "MM\/dd\/yyyy") & "#")
                     Select Case datarow("TransType").ToString
                         Case "Payment"
                             nTotalPayments += datarow("DebitAmount")
@@ -895,7 +895,7 @@ Public Class mdiMain
     ''' <summary>
     ''' Returns the first day of the month iMonthsAgo months back; 0 gives the first of the current
     ''' month. DateAdd clamps the day to the target month's end, so starting from the 31st never
-    ''' skips a month. CDate reads the "month/1/year" text with the current culture's date order.
+    ''' skips a month.
     ''' </summary>
     Public Function fcnGetStartDate(ByVal iMonthsAgo As Integer) As Date
         Dim dateStartOfMonth As Date
@@ -906,7 +906,7 @@ Public Class mdiMain
         dateStartOfMonth = FormatDateTime(DateAdd(DateInterval.Month, iMonthsAgo * -1, Now), DateFormat.ShortDate)
         iCalculatedMonth = dateStartOfMonth.Month
         iCalculatedYear = dateStartOfMonth.Year()
-        dateCorrectedStartMonth = FormatDateTime(CDate(iCalculatedMonth & "/" & "1" & "/" & iCalculatedYear), DateFormat.ShortDate)
+        dateCorrectedStartMonth = FormatDateTime(DateSerial(iCalculatedYear, iCalculatedMonth, 1), DateFormat.ShortDate)
         Return dateCorrectedStartMonth
     End Function
     ''' <summary>
@@ -923,9 +923,8 @@ Public Class mdiMain
         iCalculatedMonth = dateEndDate.Month
         iCalculatedYear = dateEndDate.Year()
         'find the last day of the month
-        dateCorrectEndMonth = FormatDateTime(CDate(iCalculatedMonth & "/" _
-        & DateTime.DaysInMonth(iCalculatedYear, iCalculatedMonth) _
-            & "/" & iCalculatedYear), DateFormat.ShortDate)
+        dateCorrectEndMonth = FormatDateTime(DateSerial(iCalculatedYear, iCalculatedMonth, _
+        DateTime.DaysInMonth(iCalculatedYear, iCalculatedMonth)), DateFormat.ShortDate)
         Return dateCorrectEndMonth
     End Function
 

@@ -96,12 +96,13 @@ Module modOFXtoXML
 
         FileOpen(1, strInputFile, OpenMode.Input)
         ' Header lines before the "<OFX>" line are read and skipped. Only a line starting with
-        ' "<OFX>" ends this search.
-        Do
+        ' "<OFX>" ends this search; an empty file has no line to read.
+        Do Until bXMLFile = True Or EOF(1)
             Call subShowBusy()
 
             strInputLine = LineInput(1).Trim
-            If strInputLine.Length > 1 Then
+            ' A line shorter than "<OFX>" cannot start with it.
+            If strInputLine.Length > 4 Then
                 If UCase(strInputLine.Substring(0, 5)) = "<OFX>" Then
                     If strInputLine.Trim.Length > 5 Then
                         ' Text after "<OFX>" on the same line means the whole body is on one line.
@@ -117,7 +118,7 @@ Module modOFXtoXML
                     End If
                 End If
             End If
-        Loop Until bXMLFile = True Or EOF(1)
+        Loop
 
         If bXMLFile = True Then 'Found it - now convert the file
             ' "stmt.ofx" becomes "stmt.xml". The last three characters are replaced whatever they
@@ -1147,6 +1148,8 @@ Module modOFXtoXML
         Catch e As Exception
 
             MsgBox("Unable to remove file white spaces: " & e.Message)
+            ' Both files are let go, so the conversion can open file number 1 again.
+            FileClose(1, 2)
 
         End Try
     End Sub
@@ -1165,7 +1168,13 @@ Module modOFXtoXML
         Dim ReadCSVDataA As New OleDb.OleDbDataAdapter
         ReadCSVDataA.SelectCommand = SQLcmd
         Dim ReadCSVDataS As New DataSet
-        ReadCSVDataA.Fill(ReadCSVDataS, "ReadCSV")
+        Try
+            ReadCSVDataA.Fill(ReadCSVDataS, "ReadCSV")
+        Catch
+            ' A file that cannot be read still lets go of the connection.
+            connText.Close()
+            Throw
+        End Try
         Dim TestDataTable As DataTable
         TestDataTable = ReadCSVDataS.Tables(0)
 

@@ -345,23 +345,24 @@ Module modRegistry
     ''' <remarks></remarks>
     Function fcnLoadZalledorDataLocation() As String
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SolroVik\SyreTec", RegistryKeyPermissionCheck.ReadWriteSubTree)
+            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SolroVik\SyreTec", RegistryKeyPermissionCheck.ReadWriteSubTree)
 
-            ' Development runs read a separate value, so neither mode overwrites the other's
-            ' location. Returns Nothing when the value is absent, empty or unreadable.
-            If bDevLocation Then
-                If key.GetValue("ZalledorDataLocationDev") <> Nothing Then
-                    Return CType(key.GetValue("ZalledorDataLocationDev"), String)
+                ' Development runs read a separate value, so neither mode overwrites the other's
+                ' location. Returns Nothing when the value is absent, empty or unreadable.
+                If bDevLocation Then
+                    If key.GetValue("ZalledorDataLocationDev") <> Nothing Then
+                        Return CType(key.GetValue("ZalledorDataLocationDev"), String)
+                    Else
+                        Return Nothing
+                    End If
                 Else
-                    Return Nothing
+                    If key.GetValue("ZalledorDataLocation") <> Nothing Then
+                        Return CType(key.GetValue("ZalledorDataLocation"), String)
+                    Else
+                        Return Nothing
+                    End If
                 End If
-            Else
-                If key.GetValue("ZalledorDataLocation") <> Nothing Then
-                    Return CType(key.GetValue("ZalledorDataLocation"), String)
-                Else
-                    Return Nothing
-                End If
-            End If
+            End Using
         Catch ex As Exception
             subWriteErrorLog("Data Location", ex.Message)
             Return Nothing
@@ -453,6 +454,7 @@ Module modRegistry
             If key.GetValue("ListBackColor") <> Nothing Then
                 clrBackColorList = Color.FromArgb(CInt(key.GetValue("ListBackColor")))
             End If
+            key.Close()
         Catch ex As Exception
             subWriteErrorLog("Load Form Colors", ex.Message)
         End Try
@@ -603,6 +605,7 @@ Module modRegistry
             If key.GetValue("RowAutoPendingColor") <> Nothing Then
                 colorAutoPending = Color.FromArgb(CInt(key.GetValue("RowAutoPendingColor")))
             End If
+            key.Close()
         Catch ex As Exception
             subWriteErrorLog("Load Type Colors", ex.Message)
         End Try
@@ -727,6 +730,7 @@ Module modRegistry
             End If
             key.Close()
         Catch ex As Exception
+            If key IsNot Nothing Then key.Close()
             subWriteErrorLog("Load tax grid information", ex.Message)
         End Try
     End Sub

@@ -203,7 +203,7 @@ Module modSyreTec
     ''' <summary>
     ''' Closes the shared connection so the database file can be copied while it is not in use, then
     ''' reopens it and records the backup date. The Backups folder is not created here, so the copy
-    ''' fails into the Catch if that folder is missing.
+    ''' fails into the Catch if that folder is missing; the connection is reopened there.
     ''' </summary>
     Public Sub subBackupDB()
         Dim strDateFileName As String
@@ -220,6 +220,7 @@ Module modSyreTec
         Catch ex As Exception
             MsgBox("Backup failed! " & ex.Message)
             subWriteErrorLog("Backup failed", ex.Message)
+            If connZalledor.State = ConnectionState.Closed Then connZalledor.Open()
         End Try
         Cursor.Current = Cursors.Default
     End Sub
@@ -284,6 +285,11 @@ Module modSyreTec
             Catch ex As Exception
                 MsgBox(ex.Message)
                 subWriteErrorLog("Change Password error", ex.Message)
+                ' The file keeps its old password: the exclusive connection is let go and the
+                ' shared one opened again with the old password.
+                If myconn2 IsNot Nothing Then myconn2.Close()
+                strDataStorePassword = strDataStoreOldPassword
+                If connZalledor.State = ConnectionState.Closed Then connZalledor.Open()
             End Try
         End If
     End Sub
@@ -414,7 +420,7 @@ Module modSyreTec
 
         Else
             datarowInfo = datatblInfo.Rows(0)
-            If Val(datarowInfo("Version")) < Val(strVersionNumber) Then
+            If New Version(datarowInfo("Version").ToString) < New Version(strVersionNumber) Then
                 datarowInfo("Version") = strVersionNumber
                 Try
                     dataAdapter.Update(datatblInfo)
@@ -576,7 +582,7 @@ Module modSyreTec
         ' Selects only automatic entries due today or earlier, skipping closed accounts. They are
         ' ordered by GUID so they post in creation order. The #...# delimiters make a Jet date
         ' literal, and a Nothing filter adds no text.
-        dataAdapter = New OleDbDataAdapter("Select * from RecurringTransactions where Automatic=True and TransDate <= #" & FormatDateTime(Now, DateFormat.ShortDate) & "# " & mystring & " Order by GUID", connZalledor)
+        dataAdapter = New OleDbDataAdapter("Select * from RecurringTransactions where Automatic=True and TransDate <= #" & Format(Now, "MM\/dd\/yyyy") & "# " & mystring & " Order by GUID", connZalledor)
         mycommandbuilder = New OleDbCommandBuilder(dataAdapter)
         dataAdapter.Fill(datatblRecurringTransactions)
         If datatblRecurringTransactions.Rows.Count > 0 Then
@@ -602,7 +608,8 @@ Module modSyreTec
                         ' once inside fcnAddAutoTransactionToAccountRegister.
                         datarowTransaction("TransDate") = strNewDate
                     End If
-                Loop Until DateDiff(DateInterval.Day, CDate(strNewDate), CDate(FormatDateTime(Now, DateFormat.ShortDate))) < 0
+                    ' An entry that cannot be saved stops this transaction's catch-up; its date stays.
+                Loop Until bTransactionCreatedOK = False OrElse DateDiff(DateInterval.Day, CDate(strNewDate), CDate(FormatDateTime(Now, DateFormat.ShortDate))) < 0
 
             Next
             Try
@@ -943,20 +950,20 @@ Module modSyreTec
     End Sub
     ''' <summary>
     ''' Reloads the current-account dropdown with open accounts sorted by name while bActionEnabled
-    ''' is off. Selection is restored by list position, not by GUID. If that position no longer
-    ''' exists, both the selection and the current GUID label are cleared.
+    ''' is off. Selection is restored by GUID. If that account is no longer listed, both the
+    ''' selection and the current GUID label are cleared.
     ''' </summary>
     Public Sub subPopulateCurrentAcctCombo()
         Dim datatlAccounts As DataTable
         Dim iSelectedAcctListIndex As Integer = -1
 
         bActionEnabled = False
-        If mdiMain.cmbCurrentAccount.Text <> Nothing Then
-            iSelectedAcctListIndex = mdiMain.cmbCurrentAccount.SelectedIndex
-        End If
 
         'Load current account combo dropdown box
         datatlAccounts = fcnBuildDataTable("Select GUID,AcctName from Accounts where AcctClosed=False Order by AcctName")
+        If mdiMain.cmbCurrentAccount.Text <> Nothing Then
+            iSelectedAcctListIndex = datatlAccounts.Rows.IndexOf(datatlAccounts.Select("GUID=" & mdiMain.cmbCurrentAccount.SelectedValue).FirstOrDefault)
+        End If
         mdiMain.cmbCurrentAccount.DataSource = datatlAccounts
         mdiMain.cmbCurrentAccount.DisplayMember = "AcctName"
         mdiMain.cmbCurrentAccount.ValueMember = "GUID"
@@ -997,7 +1004,7 @@ Module modSyreTec
             If lngAccountGUID = frmAccounts.grdSummary.Rows(x).Cells("colGUID").Value Then
                 ' Rows are matched on either side of a transfer, so transfers out of this account
                 ' are included as well as transfers in.
-                datatblAcctRegister = fcnBuildDataTable("Select * from AccountRegister where (AcctGUID=" & lngAccountGUID & " or PaymentAcctGUID=" & lngAccountGUID & ") and TransDate<= #" & FormatDateTime(Now, DateFormat.ShortDate) & "#")
+                datatblAcctRegister = fcnBuildDataTable("Select * from AccountRegister where (AcctGUID=" & lngAccountGUID & " or PaymentAcctGUID=" & lngAccountGUID & ") and TransDate<= #" & Format(Now, "MM\/dd\/yyyy") & "#")
 
                 For y = 0 To datatblAcctRegister.Rows.Count - 1
                     Select Case datatblAcctRegister.Rows(y)("TransType")
@@ -1012,9 +1019,11 @@ Module modSyreTec
                                 End If
                             End If
                         Case "Deposit"
-                            dblAccountBalance += FormatNumber(datatblAcctRegister.Rows(y)("CreditAmount").ToString, -1)
-                            If datatblAcctRegister.Rows(y)("Reconciled") = True Then
-                                dblAccountRecBalance += FormatNumber(datatblAcctRegister.Rows(y)("CreditAmount").ToString, -1)
+                            If datatblAcctRegister.Rows(y)("Void") = False Then
+                                dblAccountBalance += FormatNumber(datatblAcctRegister.Rows(y)("CreditAmount").ToString, -1)
+                                If datatblAcctRegister.Rows(y)("Reconciled") = True Then
+                                    dblAccountRecBalance += FormatNumber(datatblAcctRegister.Rows(y)("CreditAmount").ToString, -1)
+                                End If
                             End If
                         ' A transfer row belongs to the receiving account (AcctGUID) and records
                         ' the sending account in PaymentAcctGUID, with the amount always in
