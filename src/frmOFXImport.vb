@@ -127,8 +127,9 @@ Public Class frmOFXImport
                     'Update AcctGUID, Category, transaction Date, Description, Transaction
                     drFromSyreTec("AcctGUID") = lngUpdateAcctGUID
                     drFromSyreTec("Category") = drFromFile.Cells("colFileCategory").Value
-                    ' The date is stored as a short-date string in the current culture's format.
-                    drFromSyreTec("TransDate") = FormatDateTime(CDate(drFromFile.Cells("colFileTransDate").Value), DateFormat.ShortDate)
+                    ' The file's month/day/year date is stored as a short-date string in the current
+                    ' culture's format.
+                    drFromSyreTec("TransDate") = FormatDateTime(Date.Parse(drFromFile.Cells("colFileTransDate").Value, Globalization.CultureInfo.InvariantCulture), DateFormat.ShortDate)
                     drFromSyreTec("Description") = drFromFile.Cells("colFileDescription").Value
                     drFromSyreTec("ZalledorTransaction") = drFromFile.Cells("colFileTransaction").Value
                     drFromSyreTec("TransType") = drFromFile.Cells("colFileTransType").Value

@@ -749,14 +749,14 @@ Module modOFXtoXML
             ' start date. dtStartSearch is the upper bound, the statement end date. A statement
             ' starting on the 8th searches from the 1st, which covers the per-row window below
             ' that reaches five days before a posted date.
-            dtEndSearch = DateAdd(DateInterval.WeekOfYear, -1, CDate(frmOFXImport.lblTransStartDate.Text))
-            dtStartSearch = frmOFXImport.lblTransEndDate.Text
+            dtEndSearch = DateAdd(DateInterval.WeekOfYear, -1, Date.Parse(frmOFXImport.lblTransStartDate.Text, Globalization.CultureInfo.InvariantCulture))
+            dtStartSearch = Date.Parse(frmOFXImport.lblTransEndDate.Text, Globalization.CultureInfo.InvariantCulture)
             lngAcctGUID = fcnGetAcctGUID()
 
             'Need to kep the code and Databinding in the DataGrid separate, so that, given diff columns,
             'the code will still work
-            dtZalledorData = fcnBuildDataTable("Select * from AccountRegister where (TransDate>=#" & dtEndSearch & _
-                                        "#) and (TransDate<=#" & dtStartSearch & "#) and (AcctGUID=" & lngAcctGUID & _
+            dtZalledorData = fcnBuildDataTable("Select * from AccountRegister where (TransDate>=#" & Format(dtEndSearch, "MM\/dd\/yyyy") & _
+                                        "#) and (TransDate<=#" & Format(dtStartSearch, "MM\/dd\/yyyy") & "#) and (AcctGUID=" & lngAcctGUID & _
                                         " or PaymentAcctGUID=" & lngAcctGUID & ") Order by TransDate DESC")
 
             ' With no register rows in range, no file row gets a match.
@@ -770,7 +770,7 @@ Module modOFXtoXML
                     ' The per-row window runs from five days before the posted date to the day
                     ' after it, both ends inclusive. A row posted on the 10th matches register
                     ' dates from the 5th through the 11th.
-                    Dim dtValue1 As Date = DateAdd(DateInterval.Day, 1, dgvFileRow.Cells("colFileTransDate").Value)
+                    Dim dtValue1 As Date = DateAdd(DateInterval.Day, 1, Date.Parse(dgvFileRow.Cells("colFileTransDate").Value, Globalization.CultureInfo.InvariantCulture))
                     Dim dtValue2 As Date = DateAdd(DateInterval.Day, -6, dtValue1) 'For no good reason, go back 5 days as Posted Date varies from transaction date
                     ' Rows without a TRNAMT have no type and are passed over.
                     Select Case dgvFileRow.Cells("colFileTransType").Value
@@ -786,7 +786,7 @@ Module modOFXtoXML
                             ' DataTable.Select can compare. A thousands separator would break the
                             ' filter expression.
                             For Each drEachRow In dtZalledorData.Select(" CreditAmount = " & FormatNumber(dgvFileRow.Cells("colFileCreditAmount").Value, -1, , TriState.False, TriState.False) & " and (TransDate>=#" _
-                                                          & dtValue2 & "#) and (TransDate<=#" & dtValue1 & "#) and (TransType='Deposit' or TransType='Transfer')")
+                                                          & Format(dtValue2, "MM\/dd\/yyyy") & "#) and (TransDate<=#" & Format(dtValue1, "MM\/dd\/yyyy") & "#) and (TransType='Deposit' or TransType='Transfer')")
                                 dtTempSearch.ImportRow(drEachRow)
                             Next
                             Select Case dtTempSearch.Rows.Count
@@ -859,7 +859,7 @@ Module modOFXtoXML
                             ' are tested.
                             For Each drEachRow In dtZalledorData.Select(" (CreditAmount = " & FormatNumber(dgvFileRow.Cells("colFileDebitAmount").Value, -1, , TriState.False, TriState.False) & _
                                                         " or DebitAmount = " & FormatNumber(dgvFileRow.Cells("colFileDebitAmount").Value, -1, , TriState.False, TriState.False) & ")" & _
-                                                        " and (TransDate>=#" & dtValue2 & "#) and (TransDate<=#" & dtValue1 & _
+                                                        " and (TransDate>=#" & Format(dtValue2, "MM\/dd\/yyyy") & "#) and (TransDate<=#" & Format(dtValue1, "MM\/dd\/yyyy") & _
                                                         "#) and (TransType='Payment' or TransType='Transfer')")
                                 dtTempSearch.ImportRow(drEachRow)
                             Next

@@ -1173,7 +1173,7 @@ Module modSyreTec
         Dim x As Integer
 
         cmbDescriptionBox.Items.Clear()
-        datatblDescriptions = fcnBuildDataTableWithParameter("Select distinct Description from AccountRegister where TransType=? and AcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & " and TransDate > #" & DateAdd(DateInterval.Year, -1, Now) & "#", strTransType)
+        datatblDescriptions = fcnBuildDataTableWithParameter("Select distinct Description from AccountRegister where TransType=? and AcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & " and TransDate > #" & Format(DateAdd(DateInterval.Year, -1, Now), "MM\/dd\/yyyy HH:mm:ss") & "#", strTransType)
         If datatblDescriptions.Rows.Count > 0 Then
 
             For x = 0 To datatblDescriptions.Rows.Count - 1

@@ -4,9 +4,36 @@ Public Class AccountTests
         Run(Sub()
                 FirstStart()
                 CreateAccount("House")
+                ChooseAccount("House")
+                ' An account sorting before the current one leaves the current one chosen.
+                CreateAccount("Boat")
+                Assert.Equal("House", Forms.mdiMain.cmbCurrentAccount.Text)
+                Assert.Equal(Forms.mdiMain.cmbCurrentAccount.SelectedValue.ToString, Forms.mdiMain.lblCurrentAcctGUID.Text)
                 CreateAccount("HOUSE")
                 Assert.Equal({"That account already exists."}, Messages)
-                Assert.Equal(1, fcnBuildDataTable("Select * from Accounts").Rows.Count)
+                Assert.Equal(2, fcnBuildDataTable("Select * from Accounts").Rows.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheAccountFormWantsANameAndTakesALonePeriodAsNoBalance()
+        Run(Sub()
+                FirstStart()
+                Dim bEnabledWithoutName As Boolean = True
+                Answer("frmManageAccount", Sub(formAnswer)
+                                               Dim formAccount As frmManageAccount = CType(formAnswer, frmManageAccount)
+                                               formAccount.cmbAcctType.Text = "Checking"
+                                               formAccount.txtNextCheckNumber.Text = "5"
+                                               bEnabledWithoutName = formAccount.btnUpdateAccount.Enabled
+                                               formAccount.txtAcctName.Text = "Shop"
+                                               formAccount.txtBeginningBalance.Text = "."
+                                               GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(formAccount.txtBeginningBalance, {EventArgs.Empty})
+                                               formAccount.btnUpdateAccount.PerformClick()
+                                           End Sub)
+                Forms.mdiMain.mnuNewAccount.PerformClick()
+                Assert.False(bEnabledWithoutName)
+                Assert.Equal("Shop 0", String.Join(" ", fcnBuildDataTable("Select AcctName,BeginningBalance from Accounts").Rows(0).ItemArray))
+                Assert.Empty(Messages)
             End Sub)
     End Sub
 

@@ -15,6 +15,7 @@ Public Class ImportTests
         AddPayment("GROCER", "25", dateWhen:=#12/10/2026#)
         Dim strPath As String = SampleCopy(strName)
         Dim strActions As String = ""
+        Dim bPairedRowSelected As Boolean
         Answer("frmOFXImport", Sub(formAnswer)
                                    Dim formImport As frmOFXImport = CType(formAnswer, frmOFXImport)
                                    formImport.lblInputFile.Text = strPath
@@ -22,6 +23,8 @@ Public Class ImportTests
                                    formImport.btnProcessFile.PerformClick()
                                    ' The current Action cell left unchanged keeps its action.
                                    formImport.grdFromTransactionFile.CurrentCell = formImport.grdFromTransactionFile.Rows(1).Cells("colFileDescription")
+                                   ' The SyreTec grid follows to the row entered.
+                                   bPairedRowSelected = formImport.grdFromSyreTec.Rows(1).Selected
                                    strActions = String.Join("|", formImport.grdFromTransactionFile.Rows.Cast(Of DataGridViewRow).Select(Function(rowEach) rowEach.Cells("colFileDescription").Value & " " & rowEach.Cells("colFileAction").Value))
                                    ' A matched row is left to Ignore; the user sets it to Reconcile.
                                    formImport.grdFromTransactionFile.Rows(0).Cells("colFileAction").Value = "Reconcile"
@@ -30,11 +33,15 @@ Public Class ImportTests
                                End Sub)
         Answer("frmSelectAccount", Sub(formAnswer)
                                        Dim grdSelect As DataGridView = CType(formAnswer, frmSelectAccount).grdSelectAccount
+                                       ' With no account chosen, Select Account does nothing.
+                                       grdSelect.ClearSelection()
+                                       CType(formAnswer, frmSelectAccount).btnSelectAccount.PerformClick()
                                        grdSelect.Rows(RowIndex(grdSelect, "colAcctName", "Main")).Selected = True
                                        CType(formAnswer, frmSelectAccount).btnSelectAccount.PerformClick()
                                    End Sub)
         Forms.mdiMain.mnuImportTransactionFile.PerformClick()
         Assert.Equal("GROCER MARKET Ignore|PAYROLL Add", strActions)
+        Assert.True(bPairedRowSelected)
         Assert.Equal("000111222", fcnBuildDataTable("Select AcctNumber from Accounts").Rows(0)(0))
         Dim datatblRegister As DataTable = fcnBuildDataTable("Select Description,Reconciled,CreditAmount from AccountRegister Order by GUID")
         Assert.Equal("GROCER True |PAYROLL False 500", String.Join("|", datatblRegister.Rows.Cast(Of DataRow).Select(Function(rowEach) String.Join(" ", rowEach.ItemArray))))
@@ -45,15 +52,21 @@ Public Class ImportTests
     Public Sub AFileWithNoOfxBlockCannotBeConverted()
         Run(Sub()
                 FirstStart()
-                Dim strPath As String = SampleCopy("not-a-bank-file.ofx")
-                Answer("frmOFXImport", Sub(formAnswer)
-                                           CType(formAnswer, frmOFXImport).lblInputFile.Text = strPath
-                                           CType(formAnswer, frmOFXImport).btnProcessFile.Enabled = True
-                                           CType(formAnswer, frmOFXImport).btnProcessFile.PerformClick()
-                                           CType(formAnswer, frmOFXImport).btnClose.PerformClick()
-                                       End Sub)
-                Forms.mdiMain.mnuImportTransactionFile.PerformClick()
-                Assert.Equal({"Unable to convert file!"}, Messages)
+                Dim strEmpty As String = IO.Path.Combine(IO.Path.GetTempPath(), "SyreTecTests", "empty.ofx")
+                IO.File.WriteAllText(strEmpty, "")
+                For Each strPath As String In {SampleCopy("not-a-bank-file.ofx"), strEmpty}
+                    Answer("frmOFXImport", Sub(formAnswer)
+                                               CType(formAnswer, frmOFXImport).lblInputFile.Text = strPath
+                                               CType(formAnswer, frmOFXImport).btnProcessFile.Enabled = True
+                                               CType(formAnswer, frmOFXImport).btnProcessFile.PerformClick()
+                                               CType(formAnswer, frmOFXImport).btnClose.PerformClick()
+                                           End Sub)
+                    Forms.mdiMain.mnuImportTransactionFile.PerformClick()
+                Next
+                ' An empty file cannot be trimmed either; it is let go and found no bank file.
+                Assert.Equal(3, Messages.Count)
+                Assert.Equal({"Unable to convert file!", "Unable to convert file!"}, {Messages(0), Messages(2)})
+                Assert.StartsWith("Unable to remove file white spaces: ", Messages(1))
             End Sub)
     End Sub
 
@@ -67,8 +80,9 @@ Public Class ImportTests
         Dim objConnection As Object = Activator.CreateInstance(asmProgram.GetType("System.Data.OleDb.OleDbConnection"), strConnection)
         objConnection.Open()
         For Each strSQL As String In {"Create Table Account ([Description] Text(50), [Transaction] Text(20), [Category] Text(50), [Comments] Memo, [TransType] Text(10), [Amount] Currency, [TaxItem] Text(1), [Void] Text(1), [Reconciled] Text(1), [DatePaid] Long)",
-                                      "Insert into Account Values ('Rent', '101', 'Housing', 'December', 'Debit', 500, 'X', '', 'X', 13492)",
+                                      "Insert into Account Values ('Rent', '101', 'Housing', 'December', Null, 500, 'X', '', 'X', 13492)",
                                       "Insert into Account Values ('Salary', 'AutoDep', 'Pay', '', 'Credit', 900, '', '', '', 13493)",
+                                      "Insert into Account Values ('Refund', 'AutoDep', 'Pay', '', 'Credit', 50, '', 'X', '', 13491)",
                                       "Create Table Categories ([CategoryDescription] Text(50), [TaxItem] Text(1))",
                                       "Insert into Categories Values ('Housing', 'X')", "Insert into Categories Values ('Pay', '')"}
             subCreateTableOrIndex(objConnection, strSQL, "older")
@@ -92,8 +106,12 @@ Public Class ImportTests
                     Forms.frmImport.ShowDialog()
                 Next
                 Dim datatblRegister As DataTable = fcnBuildDataTable("Select Description,ZalledorTransaction,TransType,DebitAmount,CreditAmount,TaxItem,Reconciled,TransDate from AccountRegister Order by GUID")
-                Assert.Equal("Rent 101 Payment 500  True True " & DateAdd(DateInterval.Day, 13492, #1/1/1990#).ToString & "|Salary Deposit Deposit  900 False False " & DateAdd(DateInterval.Day, 13493, #1/1/1990#).ToString,
+                Assert.Equal("Rent 101 Payment 500  True True " & DateAdd(DateInterval.Day, 13492, #1/1/1990#).ToString & "|Salary Deposit Deposit  900 False False " & DateAdd(DateInterval.Day, 13493, #1/1/1990#).ToString & "|Refund Deposit Deposit  50 False False " & DateAdd(DateInterval.Day, 13491, #1/1/1990#).ToString,
                              String.Join("|", datatblRegister.Rows.Cast(Of DataRow).Select(Function(rowEach) String.Join(" ", rowEach.ItemArray))))
+                ' A voided deposit counts in no balance.
+                Forms.frmCheckRegister.cmbRegisterView.Text = "Full Account"
+                Assert.Equal("Refund  $50.00 -- VOID --|Rent $500.00  ($500.00)|Salary  $900.00 $400.00", RegisterRows())
+                Assert.Equal("$400.00", Forms.mdiMain.lblCurrentBalance.Text)
                 Assert.Equal({"(Unspecified)", "Housing", "Pay"}, Forms.frmCheckRegister.cmbPaymentCategory.Items.Cast(Of String))
                 Assert.True(fcnCheckIfTaxItem("Housing"))
                 Assert.Empty(Messages)

@@ -201,6 +201,28 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub UnderADayFirstSettingTheViewStartsOnItsOwnDay()
+        Run(Sub()
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                Try
+                    StartWithAccounts("Checking")
+                    Forms.frmCheckRegister.cmbRegisterView.Text = "Full Account"
+                    AddPayment("Old", "10", dateWhen:=#11/5/2026#)
+                    AddPayment("New", "5", dateWhen:=#12/4/2026#)
+                    With Forms.frmCheckRegister
+                        .cmbRegisterView.Text = "Custom"
+                        .datetimeRegisterView.Value = #12/3/2026#
+                        .btnUpdateRegisterView.PerformClick()
+                        Assert.Equal("New £5.00  £85.00", RegisterRows())
+                    End With
+                    Assert.Equal("£85.00", Forms.mdiMain.lblCurrentBalance.Text)
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheViewPeriodSearchAndDeleteAllChangeWhatTheRegisterShows()
         Run(Sub()
                 StartWithAccounts("Checking")

@@ -26,23 +26,27 @@ Public Class ReportTests
     Public Sub SpendingByCategoryAndByDescriptionWithDetail()
         Run(Sub()
                 StartWithAMonthOfEntries()
+                ' Names with an apostrophe, a category's pasted in, are grouped like any other.
+                AddCategory("Kid's")
+                Open(Forms.frmCheckRegister)
+                AddPayment("Joe's", "5", strCategory:="Kid's")
                 Open(Forms.frmSpending)
                 With Forms.frmSpending
                     .datepickBudgetStartDate.Value = DateAdd(DateInterval.Day, -1, Today)
                     .rdoBudgetCategory.Checked = True
                     .btnGetSpendingInfo.PerformClick()
-                    Assert.Equal("Food;$25.00;$50.00;2;63%|Gifts;$30.00;$30.00;1;38%", Rows(.grdSpendingPayments))
+                    Assert.Equal("Food;$25.00;$50.00;2;59%|Gifts;$30.00;$30.00;1;35%|Kid's;$5.00;$5.00;1;6%", Rows(.grdSpendingPayments))
                     Assert.Equal("Salary;$200.00;$200.00;1;100%", Rows(.grdSpendingDeposits))
-                    Assert.Equal({"$200.00", "$80.00"}, {.lblBudgetDepositTotals.Text, .lblBudgetPaymentTotals.Text})
+                    Assert.Equal({"$200.00", "$85.00"}, {.lblBudgetDepositTotals.Text, .lblBudgetPaymentTotals.Text})
                     .rdoBudgetDescription.Checked = True
                     .btnGetSpendingInfo.PerformClick()
-                    Assert.Equal("Bread;$20.00;$20.00;1;25%|Market;$30.00;$30.00;1;38%|Toy;$30.00;$30.00;1;38%", Rows(.grdSpendingPayments))
+                    Assert.Equal("Bread;$20.00;$20.00;1;24%|Joe's;$5.00;$5.00;1;6%|Market;$30.00;$30.00;1;35%|Toy;$30.00;$30.00;1;35%", Rows(.grdSpendingPayments))
                     Dim strDetail As String = ""
                     Answer("frmBudgetDetail", Sub(formAnswer)
                                                   strDetail = formAnswer.Text & ": " & CType(formAnswer, frmBudgetDetail).grdBudgetDetail.Rows(0).Cells("colDescription").Value
                                                   formAnswer.Close()
                                               End Sub)
-                    ClickContent(.grdSpendingPayments, "colPaymentDescription", 2)
+                    ClickContent(.grdSpendingPayments, "colPaymentDescription", 3)
                     Assert.Equal("Spending Detail: *Toy", strDetail)
                 End With
                 Assert.Empty(Messages)
