@@ -89,7 +89,16 @@ Public Module Ui
             Dim actionAnswer As Action(Of Form) = If(iAnswer < 0, Sub(formMessage) fcnButton(formMessage, "").PerformClick(), lstAnswers(iAnswer).Value)
             If iAnswer >= 0 Then lstAnswers.RemoveAt(iAnswer)
             setAnswered.Add(formOpen)
-            formOpen.BeginInvoke(Sub() actionAnswer(formOpen))
+            ' An answer that fails is kept as a message and closes its dialog, so the test goes on to fail.
+            formOpen.BeginInvoke(Sub()
+                                     Try
+                                         actionAnswer(formOpen)
+                                     Catch ex As Exception
+                                         Messages.Add(ex.ToString)
+                                         formOpen.Close()
+                                         formOpen.Dispose()
+                                     End Try
+                                 End Sub)
         Next
     End Sub
 End Module
