@@ -172,8 +172,8 @@ Partial Public Class frmCheckRegister
         strSearchString = "Select * from AccountRegister where (AcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & " or PaymentAcctGUID=" & mdiMain.lblCurrentAcctGUID.Text & ")"
 
         If rdoSearchCustom.Checked Then
-            ' Both ends of the range are inclusive. ShortDate drops the time part, and # delimits
-            ' the date literal in the query.
+            ' Both ends of the range are inclusive. The dates go in month first without their time,
+            ' as Jet reads a date literal, and # delimits it in the query.
             strSearchString = strSearchString & " and (" & _
                               "TransDate >=#" & Format(datepickSearchStartDate.Value, "MM\/dd\/yyyy") & "#" & _
                               " and TransDate <=#" & Format(datepickSearchEndDate.Value, "MM\/dd\/yyyy") & "#" & ")"

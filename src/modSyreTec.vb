@@ -391,8 +391,8 @@ Module modSyreTec
     End Sub
     ''' <summary>
     ''' Stores the running Major.Minor version in ZalledorInfo. It inserts a row when the table is empty
-    ''' and otherwise only ever raises the stored number. Val compares the text numerically, so
-    ''' "3.5" is read as 3.5.
+    ''' and otherwise only ever raises the stored number. Both are compared as versions, so
+    ''' "3.10" is above "3.9".
     ''' </summary>
     Public Sub subCheckVersion()
         Dim datatblInfo As New DataTable
