@@ -203,7 +203,7 @@ Public Class RegisterTests
     <Fact>
     Public Sub UnderADayFirstSettingTheViewStartsOnItsOwnDay()
         Run(Sub()
-                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-AU")
                 Try
                     StartWithAccounts("Checking")
                     Forms.frmCheckRegister.cmbRegisterView.Text = "Full Account"
@@ -213,9 +213,9 @@ Public Class RegisterTests
                         .cmbRegisterView.Text = "Custom"
                         .datetimeRegisterView.Value = #12/3/2026#
                         .btnUpdateRegisterView.PerformClick()
-                        Assert.Equal("New £5.00  £85.00", RegisterRows())
+                        Assert.Equal("New $5.00  $85.00", RegisterRows())
                     End With
-                    Assert.Equal("£85.00", Forms.mdiMain.lblCurrentBalance.Text)
+                    Assert.Equal("$85.00", Forms.mdiMain.lblCurrentBalance.Text)
                 Finally
                     Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
                 End Try
