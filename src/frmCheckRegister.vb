@@ -2,7 +2,6 @@ Imports System.Data.OleDb
 Imports System.ComponentModel
 
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     Private Sub frmCheckRegister_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         mdiMain.subEnableDisablePrintOptions(True)

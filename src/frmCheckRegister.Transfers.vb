@@ -1,7 +1,6 @@
 Imports System.Data.OleDb
 
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     ''' -----------------------------------------------------------------------------
     ''' <summary>

@@ -1,5 +1,4 @@
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Resets the deposit tab for a new entry. Pass False to keep the recurring selection while the

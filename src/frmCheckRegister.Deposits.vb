@@ -4,7 +4,6 @@ Imports ADOX
 Imports System.ComponentModel
 
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     Private Sub grdCheckRegister_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdCheckRegister.CellContentClick
         Dim datatblSelectedRecord As New DataTable

@@ -1,7 +1,6 @@
 Option Strict Off
 
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     Private Sub lnklblDepositSplitTransaction_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblDepositSplitTransaction.LinkClicked
         ' With no split rows loaded and no saved deposit, fetch one SplitEntry row only to get the

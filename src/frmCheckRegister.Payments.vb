@@ -1,6 +1,5 @@
 Imports System.Data.OleDb
 Partial Public Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
 
     Private Sub btnPaymentAddUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPaymentAddUpdate.Click
         Dim datatblPaymentUpdate As New DataTable

@@ -1,4 +1,0 @@
-Partial Class frmCheckRegister
-    Inherits System.Windows.Forms.Form
-
-End Class
