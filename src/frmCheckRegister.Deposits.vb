@@ -1,7 +1,4 @@
 Imports System.Data.OleDb
-Imports Microsoft.VisualBasic.ControlChars
-Imports ADOX
-Imports System.ComponentModel
 
 Partial Public Class frmCheckRegister
 

@@ -3,8 +3,6 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.Data.OleDb
-Imports System.Drawing.Image
-Imports System.Drawing.Printing
 ''' <summary>
 ''' Main MDI window. It hosts the child forms, the account picker, the six-month chart and the tray
 ''' icon, and runs the daily processing while it is minimized.
