@@ -300,10 +300,10 @@ Partial Public Class frmCheckRegister
 
     Private Sub txtPaymentAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPaymentAmount.KeyPress
 
-        ' Only digits, the decimal point and backspace (character 8) get through. Setting KeyChar
-        ' to Chr(0) discards any other key.
-        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "." And Not Asc(e.KeyChar) = 8 Then
-            e.KeyChar = Chr(0)
+        ' Only digits, the decimal point and backspace get through. Setting KeyChar
+        ' to ControlChars.NullChar discards any other key.
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = ControlChars.Back Then
+            e.KeyChar = ControlChars.NullChar
         End If
 
     End Sub
@@ -340,8 +340,8 @@ Partial Public Class frmCheckRegister
     Private Sub txtCheckNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCheckNumber.KeyPress
 
         ' Check numbers accept digits and backspace only, with no decimal point.
-        If Not IsNumeric(e.KeyChar) And Not Asc(e.KeyChar) = 8 Then
-            e.KeyChar = Chr(0)
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back Then
+            e.KeyChar = ControlChars.NullChar
         End If
 
     End Sub
@@ -360,8 +360,8 @@ Partial Public Class frmCheckRegister
 
     Private Sub txtTransferAmount_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTransferAmount.KeyPress
 
-        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "." And Not Asc(e.KeyChar) = 8 Then
-            e.KeyChar = Chr(0)
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = ControlChars.Back Then
+            e.KeyChar = ControlChars.NullChar
         End If
 
     End Sub

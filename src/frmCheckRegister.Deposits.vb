@@ -367,8 +367,8 @@ Partial Public Class frmCheckRegister
 
     Private Sub txtDepositAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDepositAmount.KeyPress
         'Only allow numeric charactors (and backspace for editing)
-        If Not IsNumeric(e.KeyChar) And e.KeyChar <> "." And Asc(e.KeyChar) <> 8 Then
-            e.KeyChar = Chr(0)
+        If Not IsNumeric(e.KeyChar) And e.KeyChar <> "." And e.KeyChar <> ControlChars.Back Then
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
 

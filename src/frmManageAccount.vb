@@ -141,7 +141,7 @@ Public Class frmManageAccount
 
     Private Sub txtNextCheckNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNextCheckNumber.KeyPress
         ' Only digits and backspace (8) are accepted.
-        If Not IsNumeric(e.KeyChar) And Not Asc(e.KeyChar) = 8 Then e.Handled = True
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back Then e.Handled = True
     End Sub
 
     Private Sub txtNextCheckNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNextCheckNumber.TextChanged
@@ -186,7 +186,7 @@ Public Class frmManageAccount
     Private Sub txtBeginningBalance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBeginningBalance.KeyPress
         ' Only digits, backspace (8) and period (46) are accepted, so a minus sign cannot be
         ' typed.
-        If Not IsNumeric(e.KeyChar) And Not Asc(e.KeyChar) = 8 And Not Asc(e.KeyChar) = 46 Then e.Handled = True
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back And Not e.KeyChar = "." Then e.Handled = True
     End Sub
 
     Private Sub txtBeginningBalance_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBeginningBalance.LostFocus

@@ -28,10 +28,10 @@ Module modSyreTec
     ''' <summary>
     ''' Row background colors applied by subSetRowBackColor.
     ''' </summary>
-    Public colorUnreconciled As Color = Color.FromArgb(CType(255, Integer), CType(220, Integer), CType(185, Integer))
+    Public colorUnreconciled As Color = Color.FromArgb(255, 220, 185)
     Public colorReconciled As Color = Color.White
-    Public colorPending As Color = Color.FromArgb(CType(255, Integer), CType(255, Integer), CType(151, Integer))
-    Public colorAutoPending As Color = Color.FromArgb(CType(187, Integer), CType(255, Integer), CType(187, Integer))
+    Public colorPending As Color = Color.FromArgb(255, 255, 151)
+    Public colorAutoPending As Color = Color.FromArgb(187, 255, 187)
     Public datatblSplitEntry As New DataTable
     Public strDataStorePassword As String
     Public strDataStoreOldPassword As String
@@ -46,14 +46,11 @@ Module modSyreTec
     Public iCurrentPage As Integer = 1
     Public iCurrentTaxRow As Integer = 0
     Public iCurrentRegisterRow As Integer = 0
-    ''' <summary>
-    ''' Each component is cast to Byte, so it must stay within 0 to 255.
-    ''' </summary>
-    Public clrBackColor As Color = Color.FromArgb(CType(CType(219, Integer), Byte), CType(CType(227, Integer), Byte), CType(CType(227, Integer), Byte))
+    Public clrBackColor As Color = Color.FromArgb(219, 227, 227)
     Public strZalledorDataLocation As String
     Public strOldZalledorDataLocation As String
     Public strHelpNamespace As String = "syretec.chm"
-    Public clrBackColorList As Color = Color.FromArgb(CType(CType(219, Integer), Byte), CType(CType(227, Integer), Byte), CType(CType(227, Integer), Byte))
+    Public clrBackColorList As Color = Color.FromArgb(219, 227, 227)
     Public strCurrentAcctType As String
     Public dateTestDate As Date
     Public iPreviousWindowState As Integer = 0
